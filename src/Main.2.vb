@@ -15,7 +15,58 @@ Partial Public Class Main
 
 #Region "SMTP"
 
-    Private Sub SMTPAccountsButtons_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub LoadSMTPs()
+        If Not startPath Like "*Debug" Then On Error Resume Next
+        lvSMTPs.Items.Clear()
+        lvSMTPs.ListViewItemSorter = Nothing
+        ' The fields are those of SelectSMTP, in its order, so a Tag is the record TestSMTP takes.
+        Dim r As SQLiteDataReader = ss.RetrieveSet("SELECT server, port, protocol, auth, IFNULL(user, ''), IFNULL(passwd, ''), IFNULL(dname, ''), email, " & _
+            "IFNULL(receiptname, ''), IFNULL(receiptemail, ''), IFNULL(sendername, ''), IFNULL(senderemail, ''), IFNULL(replyname, ''), IFNULL(replyemail, '') FROM smtps")
+        With r
+            If .HasRows Then
+                Dim newItem As ListViewItem
+                While .Read
+                    newItem = lvSMTPs.Items.Add(.GetValue(0).ToString)
+                    newItem.SubItems.Add(.GetValue(1).ToString)
+                    newItem.SubItems.Add(.GetValue(7).ToString)
+                    ' The default account, matched by its email address, is shown in bold.
+                    If newItem.SubItems(2).Text.ToLower = defSMTP.ToLower Then
+                        newItem.Font = New Font(newItem.Font, newItem.Font.Style Or FontStyle.Bold)
+                    End If
+                    newItem.Tag = ""
+                    For i As Integer = 0 To .FieldCount - 1
+                        newItem.Tag = newItem.Tag.ToString & .GetValue(i).ToString & vbTab
+                    Next
+                    newItem.Tag = newItem.Tag.ToString.Substring(0, newItem.Tag.ToString.Length - 1)
+                End While
+                lvSMTPs.Items(0).Selected = True
+            End If
+            .Close()
+        End With
+    End Sub
+
+    Private Sub EditorCopySMTP(ByVal action As String)
+        If Not startPath Like "*Debug" Then On Error Resume Next
+        If lvSMTPs.Items.Count < 1 Then
+            MsgBox(IIf(action = "E", "No available SMTP account for editing.", "No available SMTP account for copying.").ToString, vbOKOnly Or vbInformation)
+            Exit Sub
+        End If
+        Dim SMTPModel As ListViewItem
+        If lvSMTPs.SelectedItems.Count > 0 Then
+            SMTPModel = lvSMTPs.SelectedItems(0)
+            For Each item As ListViewItem In lvSMTPs.SelectedItems
+                item.Selected = False
+            Next
+        Else
+            SMTPModel = lvSMTPs.Items(0)
+        End If
+        SMTPModel.Selected = True
+        ' "E" or "C" is left in the Tag before the modal editor opens.
+        lvSMTPs.Tag = action
+        SMTPEditor.ShowDialog()
+    End Sub
+
+    Private Sub SMTPAccountsButtons_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bSAAdd.Click, bSAEdit.Click, bSACopy.Click, bSADel.Click, bSADefault.Click, bSATest.Click
         ' The On Error Resume Next pattern swallows errors except when the start path ends in
         ' "Debug".
         If Not startPath Like "*Debug" Then On Error Resume Next
@@ -76,7 +127,7 @@ Partial Public Class Main
                 End If
                 If cbProxy.Checked And defProxy.Length < 1 Then
                     MsgBox("If you want to use the proxy server to test the SMTP account, please create one proxy server at least.", vbOKOnly Or vbInformation)
-                    tc.SelectedIndex = 1
+                    tc.SelectedIndex = 5
                     Exit Sub
                 End If
                 Dim SMTPModel As ListViewItem
@@ -109,7 +160,7 @@ Partial Public Class Main
         End Select
     End Sub
 
-    Private Sub cmsSA_ItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs)
+    Private Sub cmsSA_ItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles cmsSA.ItemClicked
         If Not startPath Like "*Debug" Then On Error Resume Next
         Select Case e.ClickedItem.Name
             Case tsmiN.Name
@@ -122,6 +173,139 @@ Partial Public Class Main
                 lvSMTPs.Tag = "AH"
         End Select
         SMTPEditor.ShowDialog()
+    End Sub
+
+#End Region
+
+#Region "Email folders"
+
+    Private Sub LoadFolders()
+        If Not startPath Like "*Debug" Then On Error Resume Next
+        clb.Items.Clear()
+        Dim r As SQLiteDataReader = ss.RetrieveSet("SELECT folder FROM emails")
+        While r.Read
+            clb.Items.Add(r.GetValue(0).ToString)
+        End While
+        r.Close()
+    End Sub
+
+    ' Stores the folder and returns what FileChecker reports of the email files in it, or an
+    ' empty string when the folder is already listed.
+    Friend Function AddEmailsFolder(ByVal folder As String) As String
+        If Not startPath Like "*Debug" Then On Error Resume Next
+        If ss.Retrieve1V("SELECT COUNT(*) FROM emails WHERE LOWER(folder) = LOWER(@p0)", folder) > 0 Then Return ""
+        ss.Modify("INSERT INTO emails(folder) VALUES(@p0)", folder)
+        clb.Items.Add(folder)
+        ' Searcher reads these extensions only, in the folder and its subfolders.
+        Dim files As New List(Of String)
+        For Each f As String In IO.Directory.GetFiles(folder, "*", IO.SearchOption.AllDirectories)
+            If TSSIFL.Utility.General.InStrings(IO.Path.GetExtension(f).ToLower, ".xml", ".txt", ".cfg", ".ini") Then files.Add(f)
+        Next
+        Dim report As String = CheckEmailFiles(files)
+        Return "The folder was added. " & IIf(report.Length < 1, "All the email files in it are valid.", "The following email files in it are invalid:" & vbNewLine & vbNewLine & report).ToString
+    End Function
+
+    ' Returns FileChecker's reports of the invalid files, empty when all are valid.
+    Friend Function CheckEmailFiles(ByVal files As IEnumerable(Of String)) As String
+        If Not startPath Like "*Debug" Then On Error Resume Next
+        Dim report As String = String.Empty
+        For Each f As String In files
+            If FileChecker(f).Length > 0 Then report &= FileChecker(f) & vbNewLine & vbNewLine
+        Next
+        Return report.Trim
+    End Function
+
+    Private Sub EmailFoldersButtons_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bEFAddFolder.Click, bEFDel.Click, bEFOpen.Click
+        If Not startPath Like "*Debug" Then On Error Resume Next
+        Select Case CType(sender, Control).Name
+            Case bEFAddFolder.Name
+                Dim fbd As New FolderBrowserDialog
+                If fbd.ShowDialog() <> DialogResult.OK Then Exit Sub
+                Dim report As String = AddEmailsFolder(fbd.SelectedPath)
+                If report.Length < 1 Then
+                    MsgBox("This folder already exists, please select another.", vbOKOnly Or vbInformation)
+                Else
+                    MsgBox(report, vbOKOnly Or vbInformation)
+                End If
+            Case bEFDel.Name
+                If clb.CheckedItems.Count < 1 Then
+                    MsgBox("Please check the folder(s) before deleting.", vbOKOnly Or vbInformation)
+                    Exit Sub
+                End If
+                If MsgBox("Are you sure you want to delete the checked folder(s)?", vbYesNo Or vbQuestion) <> vbYes Then Exit Sub
+                For Each folder As String In clb.CheckedItems.Cast(Of String).ToList
+                    ss.Modify("DELETE FROM emails WHERE folder = @p0", folder)
+                    clb.Items.Remove(folder)
+                Next
+            Case bEFOpen.Name
+                If clb.SelectedItem Is Nothing Then
+                    MsgBox("Please select a folder before opening.", vbOKOnly Or vbInformation)
+                    Exit Sub
+                End If
+                TSSIFL.Utility.TFile.ExecFileFolder(clb.SelectedItem.ToString)
+        End Select
+    End Sub
+
+#End Region
+
+#Region "Macros"
+
+    Public Sub LoadMacros()
+        If Not startPath Like "*Debug" Then On Error Resume Next
+        lvMacros.Items.Clear()
+        Dim r As SQLiteDataReader = ss.RetrieveSet(S_MACROS)
+        Dim newItem As ListViewItem
+        While r.Read
+            newItem = lvMacros.Items.Add(r.GetValue(0).ToString)
+            newItem.SubItems.Add(r.GetValue(1).ToString)
+            ' The captions are the macro editor's categories and the HTML editor's macro menus.
+            Select Case r.GetValue(2).ToString
+                Case "R"
+                    newItem.SubItems.Add("Recipient Information")
+                Case "S"
+                    newItem.SubItems.Add("Sending Date Time")
+                Case "M"
+                    newItem.SubItems.Add("My Information")
+                Case Else
+                    newItem.SubItems.Add("Other Information")
+            End Select
+            ' Predefined macros are gray, as the tab's legend says.
+            If r.GetValue(3).ToString = "Y" Then newItem.ForeColor = Color.Gray
+        End While
+        r.Close()
+    End Sub
+
+    Private Sub MacrosButtons_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bMAdd.Click, bMEdit.Click, bMCopy.Click, bMDel.Click
+        If Not startPath Like "*Debug" Then On Error Resume Next
+        If CType(sender, Control).Name = bMAdd.Name Then
+            lvMacros.Tag = "A"
+            MacroEditor.ShowDialog()
+            Exit Sub
+        End If
+        If lvMacros.SelectedItems.Count < 1 Then
+            MsgBox("Please select the macro(s) first.", vbOKOnly Or vbInformation)
+            Exit Sub
+        End If
+        Select Case CType(sender, Control).Name
+            Case bMEdit.Name
+                If lvMacros.SelectedItems(0).ForeColor = Color.Gray Then
+                    MsgBox("Predefined macros cannot be edited.", vbOKOnly Or vbInformation)
+                    Exit Sub
+                End If
+                lvMacros.Tag = lvMacros.SelectedItems(0)
+                MacroEditor.ShowDialog()
+            Case bMCopy.Name
+                Clipboard.Clear()
+                Clipboard.SetText("{" & lvMacros.SelectedItems(0).Text & "}")
+            Case bMDel.Name
+                If MsgBox("Are you sure you want to permanently delete the selected macro(s)?", vbYesNo Or vbQuestion) <> vbYes Then Exit Sub
+                For Each item As ListViewItem In lvMacros.SelectedItems
+                    If item.ForeColor = Color.Gray Then Continue For
+                    ss.Modify("DELETE FROM macros WHERE name = @p0 AND preset = 'N'", item.Text)
+                    lvMacros.Items.Remove(item)
+                Next
+                If lvMacros.SelectedItems.Count > 0 Then MsgBox("Predefined macros cannot be deleted.", vbOKOnly Or vbInformation)
+        End Select
     End Sub
 
 #End Region
@@ -193,7 +377,7 @@ Partial Public Class Main
         ProxyEditor.ShowDialog()
     End Sub
 
-    Private Sub ProxyServersButtons_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProxyServersButtons_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bPSAdd.Click, bPSEdit.Click, bPSCopy.Click, bPSDel.Click, bPSDefault.Click, bPSTest.Click
         If Not startPath Like "*Debug" Then On Error Resume Next
         Select Case CType(sender, Control).Name
             Case bPSAdd.Name
@@ -286,7 +470,7 @@ Partial Public Class Main
 
 #Region "Useful preferences"
 
-    Private Sub cbProxy_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbProxy_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbProxy.CheckedChanged
         If Not startPath Like "*Debug" Then On Error Resume Next
         ' Proxy use cannot be switched on without a proxy. Unchecking here raises this handler
         ' again, which then saves "N".
@@ -327,7 +511,7 @@ Partial Public Class Main
         nudOBOInterval.Value = oboInterval
     End Sub
 
-    Private Sub bHTML_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub bHTML_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles llEditor.LinkClicked, llSEditor.LinkClicked
         If Not startPath Like "*Debug" Then On Error Resume Next
         HTMLEditor.ShowDialog()
     End Sub
@@ -337,6 +521,13 @@ Partial Public Class Main
         lLicense.Text = GetLicenseText(licenseType)
         ' The tick handler runs once right away instead of waiting a whole timer interval.
         tQ_Tick(tQ, New EventArgs)
+        LoadFonts()
+        LoadSettings()
+        LoadFolders()
+        LoadMacros()
+        LoadSMTPs()
+        LoadProxies()
+        Labels_Click(lStart, e)
     End Sub
 
     Private Sub SaveSettings()
@@ -381,7 +572,7 @@ Partial Public Class Main
 
 #End Region
 
-    Private Sub ni_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ni_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ni.Click
         If Not startPath Like "*Debug" Then On Error Resume Next
         ' The window is shown before its state is restored. Otherwise a hidden window would stay
         ' minimized.
@@ -408,7 +599,7 @@ Partial Public Class Main
         Next
     End Sub
 
-    Private Sub cbCCMe_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbCCMe_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbCCMe.CheckedChanged
         If Not startPath Like "*Debug" Then On Error Resume Next
         tbCC.Enabled = cbCCMe.Checked
         If tbCC.Enabled Then
@@ -420,7 +611,7 @@ Partial Public Class Main
 
 #Region "Labels"
 
-    Private Sub Labels_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Labels_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lStart.Click, lEmails.Click, lInterfaces.Click, lMacros.Click, lSMTPs.Click, lProxies.Click, lPreferences.Click
         If Not startPath Like "*Debug" Then On Error Resume Next
         lInterfaces.BackColor = Color.FromArgb(0, 102, 0)
         If Not startPath Like "*Debug" Then On Error Resume Next
@@ -468,9 +659,60 @@ Partial Public Class Main
 
 #End Region
 
+#Region "Links"
+
+    Private Sub Links_LinkClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles llInterfaces.LinkClicked, llChecker.LinkClicked, llSChecker.LinkClicked, _
+        llLog.LinkClicked, llSLog.LinkClicked, llSQueue.LinkClicked, llSSMTPs.LinkClicked, llSWrite.LinkClicked, llSAdd.LinkClicked, llSMacros.LinkClicked, llSProxies.LinkClicked, llSPreferences.LinkClicked
+        If Not startPath Like "*Debug" Then On Error Resume Next
+        Select Case CType(sender, Control).Name
+            Case llInterfaces.Name
+                OpenRes(My.Settings.u_interface)
+            Case llChecker.Name, llSChecker.Name
+                Dim ofd As New OpenFileDialog
+                ofd.Filter = "Email Files (*.xml;*.ini;*.txt;*.cfg)|*.xml;*.ini;*.txt;*.cfg|All Files (*.*)|*.*"
+                ofd.Multiselect = True
+                If ofd.ShowDialog() <> DialogResult.OK Then Exit Sub
+                Dim report As String = CheckEmailFiles(ofd.FileNames)
+                If report.Length < 1 Then
+                    MsgBox("All the selected email files are valid.", vbOKOnly Or vbInformation)
+                Else
+                    MsgBox(report, vbOKOnly Or vbExclamation)
+                End If
+            Case llLog.Name, llSLog.Name, llSQueue.Name
+                QueueLogManager.ShowDialog()
+            Case llSSMTPs.Name
+                Labels_Click(lSMTPs, e)
+            Case llSWrite.Name
+                Labels_Click(lInterfaces, e)
+            Case llSAdd.Name
+                Labels_Click(lEmails, e)
+            Case llSMacros.Name
+                Labels_Click(lMacros, e)
+            Case llSProxies.Name
+                Labels_Click(lProxies, e)
+            Case llSPreferences.Name
+                Labels_Click(lPreferences, e)
+        End Select
+    End Sub
+
+#End Region
+
+#Region "Timer"
+
+    Private Sub t_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles t.Tick
+        If Not startPath Like "*Debug" Then On Error Resume Next
+        t.Stop()
+        If _setPos Then Exit Sub
+        _setPos = True
+        ' Only "T" starts in the tray: minimizing hides the window (Me_Resize).
+        If startPos = "T" Then Me.WindowState = FormWindowState.Minimized
+    End Sub
+
+#End Region
+
 #Region "TextBox"
 
-    Private Sub Editors_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Editors_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbCC.GotFocus
         If Not startPath Like "*Debug" Then On Error Resume Next
         CType(sender, TextBox).SelectAll()
     End Sub
@@ -479,17 +721,17 @@ Partial Public Class Main
 
 #Region "Buttons"
 
-    Private Sub bHelp_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub bHelp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bHelp.Click
         If Not startPath Like "*Debug" Then On Error Resume Next
         cmsHelp.Show(bHelp, bHelp.Width, bHelp.Height)
     End Sub
 
-    Private Sub bLicense_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub bLicense_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bLicense.Click
         If Not startPath Like "*Debug" Then On Error Resume Next
         cmsLicense.Show(bLicense, bLicense.Width, bLicense.Height)
     End Sub
 
-    Private Sub License_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub License_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmiLBuy.Click, tsmiLView.Click, tsmiLRetrieve.Click
         If Not startPath Like "*Debug" Then On Error Resume Next
         Dim nowItem As ToolStripMenuItem = CType(sender, ToolStripMenuItem)
         Select Case nowItem.Name

@@ -6,7 +6,7 @@ Partial Public Class Main
 
     'Required by the Windows Form Designer
 
-    Private Sub Help_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Help_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmiHHelp.Click, tsmiHRecommend.Click, tsmiHSupport.Click, tsmiHHome.Click, tsmiHFAQ.Click, tsmiHBlog.Click, tsmiHLatest.Click, tsmiHAbout.Click
         ' Outside a path ending in "Debug", any error skips to the next statement instead of being
         ' raised, so these menu actions fail silently.
         If Not startPath Like "*Debug" Then On Error Resume Next
@@ -40,7 +40,7 @@ Partial Public Class Main
         End Select
     End Sub
 
-    Private Sub tQ_Tick(sender As Object, e As EventArgs)
+    Private Sub tQ_Tick(sender As Object, e As EventArgs) Handles tQ.Tick
         If Not startPath Like "*Debug" Then On Error Resume Next
 
         Dim output As String = String.Empty
@@ -62,7 +62,7 @@ Partial Public Class Main
         llSQueue.Text = IIf(output.Trim.Length < 1, "None", output).ToString
     End Sub
 
-    Private Sub pbBanner_Click(sender As Object, e As EventArgs)
+    Private Sub pbBanner_Click(sender As Object, e As EventArgs) Handles pbBanner.Click
         If Not startPath Like "*Debug" Then On Error Resume Next
 
         SelfService.OpenRes(My.Settings.u_home)

@@ -189,10 +189,9 @@ Partial Public Class Main
     'Preferences TAB PAGE buttons
     '---------------------------
 
-    Private Sub PreferencesButtons_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ' This method has no Handles clause, so it runs only for buttons attached to it with
-        ' AddHandler. Errors are suppressed outside a "Debug" start path, so a failing save or
-        ' reset gives no message there.
+    Private Sub PreferencesButtons_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bPSave.Click, bPRestore.Click
+        ' Errors are suppressed outside a "Debug" start path, so a failing save or reset gives no
+        ' message there.
         If Not startPath Like "*Debug" Then On Error Resume Next
         ' The branch is picked by the control's Name, not by the object itself. If a button is
         ' renamed in the designer, its Case string no longer matches and the click does nothing,
