@@ -52,8 +52,9 @@ Public Sub Start()
   Dim terror As String = String.Empty
   Dim hasShowLimit As Boolean = False
   
-  ' This runs for the life of the job, one pass per minute because of the sleep at outSend.
-  While 1
+  ' This runs until Shutdown aborts the thread, one pass per minute because of the sleep at
+  ' outSend; the error skipping above swallows the abort, so the loop itself stops on it.
+  While (Threading.Thread.CurrentThread.ThreadState And Threading.ThreadState.AbortRequested) = 0
     If Declarer.licenseType <> "E" Then
       ' offers holds comma-separated "yyyyMM|count" entries. The quota is only checked when the
       ' current month has an entry, e.g. count 300 under license "P" (limit 300) stops sending.

@@ -30,8 +30,9 @@ Module Searcher
         Dim InsertLogEx As String = "INSERT INTO queuelog(sn, plantime, starttime, endtime, account, subject, file, state, reason, times, obofailed) SELECT "
 
         ' Each pass checks schedules against the current minute and then sleeps 10 seconds, so a
-        ' minute gets about six passes.
-        Do While True
+        ' minute gets about six passes, until Shutdown aborts the thread: the error skipping above
+        ' swallows the abort, so the loop itself stops on it.
+        Do Until (Threading.Thread.CurrentThread.ThreadState And Threading.ThreadState.AbortRequested) <> 0
 
             '# Check Folders Exists
             folder = ""
