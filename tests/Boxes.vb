@@ -1,7 +1,7 @@
 ' Answers the message boxes that the program's own code shows while a test runs it.
 Module Boxes
-    ' Runs action; each message box it shows is answered with the button whose caption is answer,
-    ' and its text is returned in order.
+    ' Runs action; each message box it shows is answered with the button whose caption is given
+    ' (else its first button), and its text is returned in order.
     Public Function Answer(ByVal caption As String, ByVal action As Action) As List(Of String)
         Dim texts As New List(Of String)
         ' Boxes are found from a pool thread and answered on their own thread, so a box that a
@@ -13,7 +13,7 @@ Module Boxes
                                              SyncLock texts
                                                  texts.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
                                              End SyncLock
-                                             f.BeginInvoke(Sub() f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = caption).PerformClick())
+                                             f.BeginInvoke(Sub() f.Controls.OfType(Of Button)().OrderBy(Function(b) b.Text.Replace("&", "") <> caption).First().PerformClick())
                                          Next
                                      End Sub, Nothing, 300, 300)
         Try
@@ -22,5 +22,41 @@ Module Boxes
             t.Dispose()
         End Try
         Return texts
+    End Function
+End Module
+
+Module Dialogs
+    ' Runs action; when a form of type T opens, handler runs on that form's thread, once.
+    Public Sub WhenShown(Of T As Form)(ByVal handler As Action(Of T), ByVal action As Action)
+        Dim done As Boolean = False
+        Dim tm As New Threading.Timer(Sub()
+                                          Dim f As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible AndAlso x.IsHandleCreated)
+                                          If f Is Nothing OrElse done Then Exit Sub
+                                          done = True
+                                          f.BeginInvoke(Sub() handler(f))
+                                      End Sub, Nothing, 500, 300)
+        Try
+            action()
+        Finally
+            tm.Dispose()
+        End Try
+        Assert.True(done, GetType(T).Name & " was not shown.")
+    End Sub
+
+    ' Raises a control's Click or a link's LinkClicked as a user's click does.
+    Public Sub Click(ByVal c As Object)
+        If TypeOf c Is LinkLabel Then
+            Dim ll As LinkLabel = DirectCast(c, LinkLabel)
+            GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ll, {New LinkLabelLinkClickedEventArgs(ll.Links(0))})
+        ElseIf TypeOf c Is ToolStripItem Then
+            DirectCast(c, ToolStripItem).PerformClick()
+        Else
+            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+        End If
+    End Sub
+
+    Public Function Explored() As String
+        Threading.Thread.Sleep(1000)
+        Return File.ReadAllText(Environment.GetEnvironmentVariable("AMSFE_EXPLORER_LOG"))
     End Function
 End Module

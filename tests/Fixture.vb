@@ -11,6 +11,7 @@ Module Fixture
         Assert.True(ss.Connect())
         ss.Modify(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "amsfe.sql")))
         ov = New TSSIFL.Utility.OV(ss, Nothing, "")
+        My.MySettings.Default.Reset()
         ReadSettings()
     End Sub
 End Module

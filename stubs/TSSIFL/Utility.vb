@@ -57,7 +57,7 @@ Namespace TSSIFL.Utility
 
         ' Opens a file or folder through the desktop shell, as SelfService.OpenRes does.
         Public Shared Sub ExecFileFolder(ByVal path As String)
-            Process.Start("explorer", """" & path.Replace("""", "") & """")
+            Shell("explorer """ & path.Replace("""", "") & """", AppWinStyle.NormalFocus)
         End Sub
     End Class
 
