@@ -848,9 +848,6 @@ Partial Class HTMLEditor
         '
         Me.ilTabs.ImageStream = CType(resources.GetObject("ilTabs.ImageStream"), System.Windows.Forms.ImageListStreamer)
         Me.ilTabs.TransparentColor = System.Drawing.Color.Transparent
-        Me.ilTabs.Images.SetKeyName(0, "design.ico")
-        Me.ilTabs.Images.SetKeyName(1, "source.ico")
-        Me.ilTabs.Images.SetKeyName(2, "preview.ico")
         '
         'tt
         '

@@ -33,7 +33,13 @@ Module Dialogs
                                           Dim f As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible AndAlso x.IsHandleCreated)
                                           If f Is Nothing OrElse done Then Exit Sub
                                           done = True
-                                          f.BeginInvoke(Sub() handler(f))
+                                          f.BeginInvoke(Sub()
+                                                          Try
+                                                              handler(f)
+                                                          Catch ex As Exception
+                                                              Console.WriteLine(ex)
+                                                          End Try
+                                                      End Sub)
                                       End Sub, Nothing, 500, 300)
         Try
             action()

@@ -1,15 +1,13 @@
 ' Shared set-up: a new application database from the shipped schema, opened through Declarer.ss,
 ' in its own start folder, with the settings read as Startup reads them.
 Module Fixture
-    Public ReadOnly Stubs As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs"))
-
     Public Sub NewDb()
         startPath = Path.Combine(Path.GetTempPath(), "amsfe-test-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(startPath)
         File.WriteAllBytes(Path.Combine(startPath, "amsfe.db"), New Byte() {})
         ss.DbFile = startPath & "\amsfe.db"
         Assert.True(ss.Connect())
-        ss.Modify(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "amsfe.sql")))
+        ss.Modify(File.ReadAllText(Path.Combine(Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly().Location), "amsfe.sql")))
         ov = New TSSIFL.Utility.OV(ss, Nothing, "")
         My.MySettings.Default.Reset()
         ReadSettings()
