@@ -28,11 +28,12 @@ End Module
 Module Dialogs
     ' Runs action; when a form of type T opens, handler runs on that form's thread, once.
     Public Sub WhenShown(Of T As Form)(ByVal handler As Action(Of T), ByVal action As Action)
-        Dim done As Boolean = False
+        Dim done As Boolean = False, shown As T = Nothing
         Dim tm As New Threading.Timer(Sub()
                                           Dim f As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible AndAlso x.IsHandleCreated)
                                           If f Is Nothing OrElse done Then Exit Sub
                                           done = True
+                                          shown = f
                                           f.BeginInvoke(Sub()
                                                           Try
                                                               handler(f)
@@ -45,6 +46,8 @@ Module Dialogs
             action()
         Finally
             tm.Dispose()
+            ' Disposed here, on its own thread, rather than by a finalizer at exit.
+            If shown IsNot Nothing Then shown.Dispose()
         End Try
         Assert.True(done, GetType(T).Name & " was not shown.")
     End Sub
