@@ -79,4 +79,154 @@ Public Class WorkerTests
         Assert.Contains("filename=notes.txt", m)
         Assert.EndsWith("|1", My.Settings.offers)
     End Sub
+
+    <Fact>
+    Public Sub OneByOneSendsEachRecipientAloneAndListsFailures()
+        NewDb()
+        My.Settings.offers = ""
+        oboInterval = 0
+        AddSmtpAccount(2527, "sam@example.com")
+        defSMTP = "sam@example.com"
+        Dim subj As String = "OBO " & Guid.NewGuid().ToString("N"), longName As String = New String("L"c, 2500)
+        Dim f As String = WriteXml(NewFolder(), "obo.xml", "<Subject>" & subj & "</Subject>", "<Schedule>Daily 00:00</Schedule>",
+                                   "<To>Ann Lee|ann@example.com, " & longName & "|long@example.com</To>", "<CC>carl@example.com</CC>",
+                                   "<One_By_One>Y</One_By_One>", "<Content>Dear {Full Name of Recipient}</Content>")
+        Queue.Add(f, subj)
+        RunWorker(AddressOf Emailer.Start, 30000, Function() State(f).StartsWith("A"))
+        Dim st() As String = State(f).Split("|"c)
+        Assert.Equal({"A", "1"}, st.Take(2))
+        Assert.NotEqual("", st(2))
+        Assert.Equal({longName, "long@example.com"}, st.Skip(3))
+        Dim files As String() = Directory.GetFiles(Path.Combine(Environment.GetEnvironmentVariable("AMSFE_MAILDIR"), "new")).Select(Function(x) File.ReadAllText(x)).Where(Function(x) x.Contains(subj)).ToArray()
+        Assert.Equal(2, files.Length)
+        Assert.Contains(files, Function(x) x.Contains("X-RcptTo: ann@example.com" & vbLf) AndAlso x.Contains("Dear Ann Lee"))
+        Assert.Contains(files, Function(x) x.Contains("X-RcptTo: carl@example.com" & vbLf) AndAlso x.Contains("Dear carl"))
+    End Sub
+
+    <Fact>
+    Public Sub FailedRowsAreRetriedWithinTheirLimits()
+        NewDb()
+        My.Settings.offers = ""
+        AddSmtpAccount(2525, "sam@example.com")
+        defSMTP = "sam@example.com"
+        tryTimes = 1
+        tryInterval = 10
+        Dim folder As String = NewFolder(), old As String = Format(Now.AddMinutes(-20), "yyyy-MM-dd HH:mm:ss")
+        Dim due As String = WriteIni(folder, "due.ini", "Hi", "Subject=Retry due", "To=a@example.com")
+        Dim recent As String = WriteIni(folder, "recent.ini", "Hi", "Subject=Retry recent", "To=a@example.com")
+        Dim spent As String = WriteIni(folder, "spent.ini", "Hi", "Subject=Retry spent", "To=a@example.com")
+        Queue.Add(due, "Retry due", "F", old, 1)
+        Queue.Add(recent, "Retry recent", "F", Format(Now, "yyyy-MM-dd HH:mm:ss"), 1)
+        Queue.Add(spent, "Retry spent", "F", old, 2)
+        RunWorker(AddressOf Emailer.Start, 30000, Function() State(due).StartsWith("S"))
+        Assert.Equal("S|2||", State(due))
+        Assert.Equal("F|1||", State(recent))
+        Assert.Equal("F|2||", State(spent))
+    End Sub
+
+    <Fact>
+    Public Sub FailedSendRecordsItsReason()
+        NewDb()
+        My.Settings.offers = ""
+        AddSmtpAccount(2527, "sam@example.com")
+        defSMTP = "sam@example.com"
+        Dim f As String = WriteIni(NewFolder(), "big.ini", New String("x"c, 3000), "Subject=Too big", "To=a@example.com")
+        Queue.Add(f, "Too big")
+        RunWorker(AddressOf Emailer.Start, 30000, Function() State(f).StartsWith("F"))
+        Dim st() As String = State(f).Split("|"c)
+        Assert.Equal({"F", "1"}, st.Take(2))
+        Assert.Contains("size", st(2).ToLower)
+        Assert.Equal("", My.Settings.offers)
+    End Sub
+
+    <Fact>
+    Public Sub SendsThroughTheDefaultProxyWhenSwitchedOn()
+        NewDb()
+        My.Settings.offers = ""
+        AddSmtpAccount(2525, "sam@example.com")
+        defSMTP = "sam@example.com"
+        useProxy = True
+        Try
+            For Each proxy As String() In {New String() {"1080", "s5"}, New String() {"8888", ""}}
+                ss.Modify("DELETE FROM proxies")
+                ss.Modify("INSERT INTO proxies(server, port, protocol, auth, user, passwd) VALUES('127.0.0.1', @p0, @p1, 'N', '', '')", proxy(0), proxy(1))
+                defProxy = "127.0.0.1" & vbTab & proxy(0) & vbTab & proxy(1) & vbTab & "N" & vbTab & vbTab
+                Dim subj As String = "Proxy " & proxy(0) & " " & Guid.NewGuid().ToString("N")
+                Dim f As String = WriteIni(NewFolder(), "p.ini", "Via proxy", "Subject=" & subj, "To=a@example.com")
+                Queue.Add(f, subj)
+                RunWorker(AddressOf Emailer.Start, 30000, Function() State(f).StartsWith("S"))
+                Assert.Equal("S|1||", State(f))
+                Assert.NotNull(Received(subj))
+            Next
+            ' With only a dead proxy, nothing is sent and the user is told.
+            ss.Modify("UPDATE proxies SET port = 1081")
+            defProxy = defProxy.Replace("8888", "1081")
+            Dim dead As String = WriteIni(NewFolder(), "d.ini", "Hi", "Subject=Dead proxy", "To=a@example.com")
+            Queue.Add(dead, "Dead proxy")
+            Dim texts As List(Of String) = Answer("OK", Sub() RunWorker(AddressOf Emailer.Start, 8000))
+            Assert.Equal({"You have unsent emails, but there is no available proxy server for connecting to your SMTP server."}, texts)
+            Assert.Equal("Q|0||", State(dead))
+        Finally
+            useProxy = False
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub HtmlContentFolderAttachmentsAndDeleteAfterSending()
+        NewDb()
+        My.Settings.offers = ""
+        AddSmtpAccount(2525, "sam@example.com")
+        defSMTP = "sam@example.com"
+        Dim folder As String = NewFolder(), pics As String = Path.Combine(startPath, "pics"), html As String = Path.Combine(startPath, "body.html")
+        Directory.CreateDirectory(pics)
+        File.WriteAllText(Path.Combine(pics, "a.txt"), "picture")
+        File.WriteAllText(html, "<p>Hello {My Company}</p>")
+        ss.Modify("INSERT INTO macros(name, text, category, preset) VALUES('My Company', 'ACME', 'O', 'N')")
+        Dim subj As String = "HTML " & Guid.NewGuid().ToString("N")
+        Dim f As String = WriteXml(folder, "h.xml", "<Subject>" & subj & "</Subject>", "<Schedule>Daily 00:00</Schedule>", "<To>a@example.com</To>",
+                                   "<Mail_Type>R</Mail_Type>", "<Content>" & html & "</Content>", "<Attachments>" & pics & "*E</Attachments>", "<Delete_File_After_Sent>Y</Delete_File_After_Sent>")
+        Queue.Add(f, subj)
+        RunWorker(AddressOf Emailer.Start, 30000, Function() State(f).StartsWith("S"))
+        Assert.Equal("S|1||", State(f))
+        Dim m As String = Received(subj)
+        Assert.Contains("Content-Type: text/html", m)
+        Assert.Contains("Hello ACME", m)
+        Assert.Contains("filename=pics.zip", m)
+        Assert.True(File.Exists(Path.Combine(startPath, "pics.zip")))
+        Assert.True(Directory.Exists(pics))
+        Assert.Empty(Directory.GetFiles(pics))
+        Assert.False(File.Exists(f))
+    End Sub
+
+    <Fact>
+    Public Sub FreeLicenseStopsAtFiftyAMonth()
+        NewDb()
+        Dim month As String = Format(Now, "yyyyMM")
+        My.Settings.offers = ",201901|50," & month & "|49"
+        UpdateSpent()
+        Assert.Equal(",201901|50," & month & "|50", My.Settings.offers)
+        AddSmtpAccount(2525, "sam@example.com")
+        defSMTP = "sam@example.com"
+        Dim f As String = WriteIni(NewFolder(), "q.ini", "Hi", "Subject=Over quota", "To=a@example.com")
+        Queue.Add(f, "Over quota")
+        Dim texts As List(Of String) = Answer("No", Sub() RunWorker(AddressOf Emailer.Start, 5000))
+        Assert.Single(texts)
+        Assert.Contains("Free License and can only send up to 50 emails monthly.", texts(0))
+        Assert.Equal("Q|0||", State(f))
+    End Sub
+
+    <Fact>
+    Public Sub ShutdownStopsTheWorkersAndDisconnects()
+        NewDb()
+        searcherThread = New Threading.Thread(AddressOf Searcher.Start)
+        searcherThread.Start()
+        emailerThread = New Threading.Thread(AddressOf Emailer.Start)
+        emailerThread.Start()
+        Threading.Thread.Sleep(1000)
+        Dim app As Object = Activator.CreateInstance(GetType(Declarer).Assembly.GetType("My.MyApplication"))
+        app.GetType().GetMethod("Me_Shutdown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(app, {Nothing, EventArgs.Empty})
+        Assert.True(searcherThread.Join(5000))
+        Assert.True(emailerThread.Join(5000))
+        Assert.Throws(Of InvalidOperationException)(Sub() ss.Retrieve1V("SELECT 1"))
+    End Sub
 End Class
