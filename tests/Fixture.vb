@@ -9,7 +9,6 @@ Module Fixture
         Assert.True(ss.Connect())
         ss.Modify(File.ReadAllText(Path.Combine(Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly().Location), "amsfe.sql")))
         ov = New TSSIFL.Utility.OV(ss, Nothing, "")
-        My.MySettings.Default.Reset()
         ReadSettings()
     End Sub
 End Module
