@@ -45,6 +45,15 @@ Module Files
         Return Nothing
     End Function
 
+    ' A new database whose default account is sam@example.com on the local server at this port,
+    ' with no email counted this month.
+    Public Sub NewSender(ByVal port As Integer)
+        NewDb()
+        My.Settings.offers = ""
+        AddSmtpAccount(port, "sam@example.com")
+        defSMTP = "sam@example.com"
+    End Sub
+
     Public Sub AddSmtpAccount(ByVal port As Integer, ByVal email As String)
         ss.Modify("INSERT INTO smtps(server, port, protocol, auth, user, passwd, dname, email) VALUES('127.0.0.1', @p0, 'N', 'N', '', '', 'Sam Sender', @p1)", port, email)
     End Sub

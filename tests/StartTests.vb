@@ -12,4 +12,14 @@ Public Class StartTests
         Assert.Equal(26, oboInterval)
         Assert.Equal("", defSMTP)
     End Sub
+
+    <Fact>
+    Public Sub StartRefusesAMissingOrBrokenDatabase()
+        Dim db As New TSSIFL.Db.SQLiteService With {.DbFile = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N")) & "\amsfe.db"}
+        Assert.False(db.Connect())
+        Dim broken As String = Path.GetTempFileName()
+        File.WriteAllText(broken, "this is not a database, only some text that fills its first page of bytes......")
+        db.DbFile = broken
+        Assert.False(db.Connect())
+    End Sub
 End Class

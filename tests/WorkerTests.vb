@@ -54,10 +54,7 @@ Public Class WorkerTests
 
     <Fact>
     Public Sub QueuedFileReachesTheServer()
-        NewDb()
-        My.Settings.offers = ""
-        AddSmtpAccount(2525, "sam@example.com")
-        defSMTP = "sam@example.com"
+        NewSender(2525)
         Dim folder As String = NewFolder(), subj As String = "J17 " & Guid.NewGuid().ToString("N")
         Dim bcc As String = Path.Combine(folder, "bcc.txt"), notes As String = Path.Combine(folder, "notes.txt")
         File.WriteAllText(bcc, "Bo Bcc|bo@example.com" & vbNewLine & vbNewLine & "bee@example.com")
@@ -82,11 +79,8 @@ Public Class WorkerTests
 
     <Fact>
     Public Sub OneByOneSendsEachRecipientAloneAndListsFailures()
-        NewDb()
-        My.Settings.offers = ""
+        NewSender(2527)
         oboInterval = 0
-        AddSmtpAccount(2527, "sam@example.com")
-        defSMTP = "sam@example.com"
         Dim subj As String = "OBO " & Guid.NewGuid().ToString("N"), longName As String = New String("L"c, 2500)
         Dim f As String = WriteXml(NewFolder(), "obo.xml", "<Subject>" & subj & "</Subject>", "<Schedule>Daily 00:00</Schedule>",
                                    "<To>Ann Lee|ann@example.com, " & longName & "|long@example.com</To>", "<CC>carl@example.com</CC>",
@@ -105,10 +99,7 @@ Public Class WorkerTests
 
     <Fact>
     Public Sub FailedRowsAreRetriedWithinTheirLimits()
-        NewDb()
-        My.Settings.offers = ""
-        AddSmtpAccount(2525, "sam@example.com")
-        defSMTP = "sam@example.com"
+        NewSender(2525)
         tryTimes = 1
         tryInterval = 10
         Dim folder As String = NewFolder(), old As String = Format(Now.AddMinutes(-20), "yyyy-MM-dd HH:mm:ss")
@@ -126,10 +117,7 @@ Public Class WorkerTests
 
     <Fact>
     Public Sub FailedSendRecordsItsReason()
-        NewDb()
-        My.Settings.offers = ""
-        AddSmtpAccount(2527, "sam@example.com")
-        defSMTP = "sam@example.com"
+        NewSender(2527)
         Dim f As String = WriteIni(NewFolder(), "big.ini", New String("x"c, 3000), "Subject=Too big", "To=a@example.com")
         Queue.Add(f, "Too big")
         RunWorker(AddressOf Emailer.Start, 30000, Function() State(f).StartsWith("F"))
@@ -141,10 +129,7 @@ Public Class WorkerTests
 
     <Fact>
     Public Sub SendsThroughTheDefaultProxyWhenSwitchedOn()
-        NewDb()
-        My.Settings.offers = ""
-        AddSmtpAccount(2525, "sam@example.com")
-        defSMTP = "sam@example.com"
+        NewSender(2525)
         useProxy = True
         Try
             For Each proxy As String() In {New String() {"1080", "s5"}, New String() {"8888", ""}}
@@ -173,10 +158,7 @@ Public Class WorkerTests
 
     <Fact>
     Public Sub HtmlContentFolderAttachmentsAndDeleteAfterSending()
-        NewDb()
-        My.Settings.offers = ""
-        AddSmtpAccount(2525, "sam@example.com")
-        defSMTP = "sam@example.com"
+        NewSender(2525)
         Dim folder As String = NewFolder(), pics As String = Path.Combine(startPath, "pics"), html As String = Path.Combine(startPath, "body.html")
         Directory.CreateDirectory(pics)
         File.WriteAllText(Path.Combine(pics, "a.txt"), "picture")
