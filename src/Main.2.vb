@@ -575,11 +575,9 @@ Partial Public Class Main
     Private Sub ni_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ni.Click
         If Not startPath Like "*Debug" Then On Error Resume Next
         ' The window is shown before its state is restored. Otherwise a hidden window would stay
-        ' minimized. Under Mono that first Show still raises Resize as minimized, which hides the
-        ' window again, so it is shown once more after the state is restored.
+        ' minimized.
         MyBase.Show()
         Me.WindowState = FormWindowState.Normal
-        MyBase.Show()
         Me.Activate()
     End Sub
 
