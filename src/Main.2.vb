@@ -575,10 +575,7 @@ Partial Public Class Main
     Private Sub ni_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ni.Click
         If Not startPath Like "*Debug" Then On Error Resume Next
         ' The window is shown before its state is restored. Otherwise a hidden window would stay
-        ' minimized. Under Mono the state is restored, and processed, first as well: showing the
-        ' window while it is still minimized raises Resize, which hides it again.
-        Me.WindowState = FormWindowState.Normal
-        Application.DoEvents()
+        ' minimized.
         MyBase.Show()
         Me.WindowState = FormWindowState.Normal
         Me.Activate()
