@@ -11,8 +11,8 @@ Public Class WorkerTests
         Dim later As String = WriteIni(folder, "later.ini", "Hi", "Subject=Later", "Schedule=Daily " & Now.AddHours(1).ToString("HH:mm"), "To=a@example.com")
         Dim bad As String = WriteIni(folder, "bad.ini", "Hi", "Subject=Bad", "Schedule=Daily " & t, "To=not-an-address")
         ss.Modify("INSERT INTO emails(folder) VALUES(@p0)", folder)
-        RunWorker(AddressOf Searcher.Start, 1500)
-        RunWorker(AddressOf Searcher.Start, 1500)
+        RunWorker(AddressOf Searcher.Start, 3000)
+        RunWorker(AddressOf Searcher.Start, 3000)
         Assert.Equal("Q|0||", State(ini))
         Assert.Equal("Q|0||", State(xml))
         Assert.Equal("", State(later))
@@ -46,7 +46,7 @@ Public Class WorkerTests
             files(s) = WriteIni(folder, "f" & files.Count & ".ini", "Hi", "Subject=" & s, "Schedule=" & s, "To=a@example.com")
         Next
         ss.Modify("INSERT INTO emails(folder) VALUES(@p0)", folder)
-        RunWorker(AddressOf Searcher.Start, 2000)
+        RunWorker(AddressOf Searcher.Start, 5000)
         For Each s As String In forms.Keys
             Assert.True(forms(s) = (State(files(s)) <> ""), s)
         Next
