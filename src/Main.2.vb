@@ -575,10 +575,13 @@ Partial Public Class Main
     Private Sub ni_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ni.Click
         If Not startPath Like "*Debug" Then On Error Resume Next
         ' The window is shown before its state is restored. Otherwise a hidden window would stay
-        ' minimized.
+        ' minimized. Me_Resize is held off meanwhile: under Mono the window still reads as minimized
+        ' until the window manager has restored it, and Me_Resize would hide it again.
+        RemoveHandler Me.Resize, AddressOf Me_Resize
         MyBase.Show()
         Me.WindowState = FormWindowState.Normal
         Me.Activate()
+        AddHandler Me.Resize, AddressOf Me_Resize
     End Sub
 
     Private Sub Me_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize

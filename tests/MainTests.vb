@@ -211,6 +211,20 @@ Public Class MainTests
                 Application.DoEvents()
             Loop
             Assert.False(m.Visible)
+            ' The tray icon brings it back, and minimizing hides it again.
+            GetType(NotifyIcon).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(m.ni, {EventArgs.Empty})
+            sw.Restart()
+            Do While sw.ElapsedMilliseconds < 1000
+                Application.DoEvents()
+            Loop
+            Assert.True(m.Visible)
+            Assert.Equal(FormWindowState.Normal, m.WindowState)
+            m.WindowState = FormWindowState.Minimized
+            sw.Restart()
+            Do While m.Visible AndAlso sw.ElapsedMilliseconds < 5000
+                Application.DoEvents()
+            Loop
+            Assert.False(m.Visible)
             ' Closing asks first; No keeps the window.
             Assert.Equal({"Are you sure you want to exit Auto Mail Sender File Edition?"}, Answer("No", Sub() m.Close()))
             Assert.False(m.IsDisposed)
