@@ -707,8 +707,8 @@ Partial Public Class Main
         t.Stop()
         If _setPos Then Exit Sub
         _setPos = True
-        ' Only "T" starts in the tray: minimizing hides the window (Me_Resize).
-        If startPos = "T" Then Me.WindowState = FormWindowState.Minimized
+        ' As in LoadSettings, any value but "N" starts in the tray: minimizing hides the window (Me_Resize).
+        If startPos <> "N" Then Me.WindowState = FormWindowState.Minimized
     End Sub
 
 #End Region
