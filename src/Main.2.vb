@@ -210,7 +210,8 @@ Partial Public Class Main
         If Not startPath Like "*Debug" Then On Error Resume Next
         Dim report As String = String.Empty
         For Each f As String In files
-            If FileChecker(f).Length > 0 Then report &= FileChecker(f) & vbNewLine & vbNewLine
+            Dim fileReport As String = FileChecker(f)
+            If fileReport.Length > 0 Then report &= fileReport & vbNewLine & vbNewLine
         Next
         Return report.Trim
     End Function
