@@ -96,12 +96,16 @@ Public Sub Start()
     ' A failed row is retried while times <= tryTimes and its last end is older than tryInterval
     ' minutes. With tryTimes 3, that allows four attempts in all. The text comparison of endtime
     ' works because this format sorts in time order.
+    Err.Clear()
     sn = ss.RetrieveSet("SELECT sn, file, subject FROM queuelog WHERE state = 'Q' OR (state = 'F' AND times < " & (Declarer.tryTimes + 1).ToString & " AND endtime < '" & Format(Now.AddMinutes(-Declarer.tryInterval), "yyyy-MM-dd HH:mm:ss") & "')")
+    ' A failed query waits for the next pass, as the reader left in sn would be read for ever.
+    If Err.Number <> 0 Then GoTo outSend
     If sn.HasRows Then
       If Declarer.useProxy Then
         proxy = SelfService.SelectProxy
         If proxy.Length < 1 Then
           MsgBox("You have unsent emails, but there is no available proxy server for connecting to your SMTP server.", MsgBoxStyle.Exclamation)
+          sn.Close()
           GoTo outSend
         End If
       Else
@@ -111,6 +115,7 @@ Public Sub Start()
       _account = SelfService.SelectSMTP(proxy)
       If _account.Length < 1 Then
         MsgBox("You have unsent emails, but there is no available SMTP account for sending them.", MsgBoxStyle.Exclamation)
+        sn.Close()
         GoTo outSend
       End If
       ' The account is tab-separated. Indexes 6 to 13 are read below, so it must have at least 14
@@ -294,8 +299,9 @@ Public Sub Start()
             End If
           End If
           If att_folders.Length > 0 Then
-            ' Zips left from earlier rows are deleted first, so folder names can be reused.
-            Kill(Declarer.startPath & "\*.zip")
+            ' Zips left from earlier rows are deleted first, so folder names can be reused; Kill
+            ' raises an error when none is there.
+            If Dir(Declarer.startPath & "\*.zip").Length > 0 Then Kill(Declarer.startPath & "\*.zip")
             att = att_folders.Split("|")
             Dim zipFile As ZipFile
             For Each atf As String In att

@@ -66,12 +66,15 @@ Public Class MacroEditor
     Private Function Save() As Boolean
         If startPath Like "*Debug" = False Then On Error Resume Next
         If CheckData() = False Then Exit Function
+        ' What CheckData skipped is cleared, so Err tells only of a failed write below.
+        Err.Clear()
 
         ' The first category is stored as "M", every other as "O".
         Dim cate$ = IIf(cbCate.SelectedIndex = 0, "M", "O").ToString, Item As ListViewItem
 
         If Me.Text = "Add Macro" Then
             ss.Modify("INSERT INTO macros(name, text, category, preset) SELECT '" & tbName.Text.Trim.Replace("'", "''") & "', '" & tbText.Text.Trim.Replace("'", "''") & "', '" & cate & "', 'N'")
+            If Err.Number <> 0 Then Exit Function
             Item = New ListViewItem(tbName.Text.Trim) : Item.SubItems.Add(tbText.Text.Trim) : Item.SubItems.Add(cbCate.Text)
             Main.lvMacros.Items.Add(Item)
         Else
@@ -80,6 +83,7 @@ Public Class MacroEditor
             ' is renamed below.
             Item = Main.lvMacros.SelectedItems(0) : str &= tbText.Text.Trim.Replace("'", "''") & "', name = '" & tbName.Text.Trim.Replace("'", "''") & "', category = '" & cate & "' WHERE '" & Item.Text.Replace("'", "''") & "' = name"
             ss.Modify(str)
+            If Err.Number <> 0 Then Exit Function
             Item.Text = tbName.Text.Trim : Item.SubItems(1).Text = tbText.Text.Trim : Item.SubItems(2).Text = cbCate.Text
         End If
         Return True

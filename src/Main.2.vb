@@ -597,10 +597,12 @@ Partial Public Class Main
         If Not startPath Like "*Debug" Then On Error Resume Next
         ' The list is cleared first so repeated loads do not duplicate the font names.
         cbFontName.Items.Clear()
-        Dim fonts() As FontFamily = (New System.Drawing.Text.InstalledFontCollection).Families
+        Dim installed As New System.Drawing.Text.InstalledFontCollection
+        Dim fonts() As FontFamily = installed.Families
         For Each font As FontFamily In fonts
             cbFontName.Items.Add(font.Name)
         Next
+        installed.Dispose()
     End Sub
 
     Private Sub cbCCMe_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbCCMe.CheckedChanged

@@ -46,6 +46,8 @@ Partial Public Class Main
         Dim output As String = String.Empty
         ' Lists files queued (Q) or in progress (P).
         Dim s = ss.RetrieveSet("SELECT file FROM queuelog WHERE state = 'Q' OR state = 'P'")
+        ' A failed query leaves the text as it was; its missing reader would be read for ever.
+        If Err.Number <> 0 Then Exit Sub
         With s
             If .HasRows Then
                 While .Read

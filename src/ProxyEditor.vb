@@ -73,9 +73,9 @@ Public Class ProxyEditor
             Exit Sub
         End If
 
-        ' OrElse keeps CInt from running on overlong or non-numeric text. The "." and space tests
-        ' reject entries like "80.5" that IsNumeric accepts.
-        If tbPort.Text.Length > 5 OrElse Not IsNumeric(tbPort.Text) OrElse (CInt(tbPort.Text) < 1 Or CInt(tbPort.Text) > 65535 Or tbPort.Text.IndexOf(".") > -1 Or tbPort.Text.IndexOf(" ") > -1) Then
+        ' OrElse keeps CInt from running on overlong or non-numeric text. The ".", "," and space
+        ' tests reject entries like "80.5" or "1,080" that IsNumeric accepts.
+        If tbPort.Text.Length > 5 OrElse Not IsNumeric(tbPort.Text) OrElse (CInt(tbPort.Text) < 1 Or CInt(tbPort.Text) > 65535 Or tbPort.Text.IndexOf(".") > -1 Or tbPort.Text.IndexOf(",") > -1 Or tbPort.Text.IndexOf(" ") > -1) Then
             MsgBox("[Port] must be between 1 and 65,535.", MsgBoxStyle.Information)
             tbPort.Text = "1080"
             Exit Sub
@@ -133,6 +133,8 @@ Public Class ProxyEditor
         If Check() = False Then
             Return False
         End If
+        ' What Check skipped is cleared, so Err tells only of a failed write below.
+        Err.Clear()
 
         ' This uses the same tab layout that InitInter splits. It is kept in the item Tag and, for
         ' the default proxy, in the app setting.
@@ -141,6 +143,7 @@ Public Class ProxyEditor
             ' Quotes are doubled for the SQL literals. Port is inserted unquoted, relying on the
             ' port validation.
             ss.Modify("INSERT INTO proxies(server, port, protocol, auth, user, passwd) SELECT '" & tbAddr.Text.Trim.Replace("'", "''") & "', " & tbPort.Text & ", '" & IIf(cbProtocol.Text = "Socks5", "s5", "").ToString & "', '" & IIf(cbAuth.Checked, "Y", "N").ToString & "', '" & tbUser.Text.Trim.Replace("'", "''") & "', '" & tbPasswd.Text.Trim.Replace("'", "''") & "'")
+            If Err.Number <> 0 Then Return False
             viProxy = Main.lvProxies.Items.Add(tbAddr.Text.Trim)
             With viProxy
                 .SubItems.Add(tbPort.Text)
@@ -161,6 +164,7 @@ Public Class ProxyEditor
             ' run before the item's text is overwritten below.
             Dim sSQL As String = "UPDATE proxies SET server = '" & tbAddr.Text.Trim.Replace("'", "''") & "', port = " & tbPort.Text & ", protocol = '" & IIf(cbProtocol.Text = "Socks5", "s5", "").ToString & "', auth = '" & IIf(cbAuth.Checked, "Y", "N").ToString & "', user = '" & tbUser.Text.Trim.Replace("'", "''") & "', passwd = '" & tbPasswd.Text.Trim.Replace("'", "''") & "' WHERE LOWER(server) = '" & viProxy.Text.Replace("'", "''").ToLower & "' AND port = " & viProxy.SubItems(1).Text & " AND user = '" & viProxy.SubItems(2).Text.Replace("'", "''") & "'"
             ss.Modify(sSQL)
+            If Err.Number <> 0 Then Return False
             With viProxy
                 .Text = tbAddr.Text.Trim
                 .SubItems(1).Text = tbPort.Text
@@ -208,7 +212,7 @@ Public Class ProxyEditor
                 If Me.Text = "Add Proxy Server" Then
                     MsgBox("This proxy server already exists, please input another.", MsgBoxStyle.Information)
                     tbAddr.Focus()
-                ElseIf (sAddr & sPort & sUser).ToLower <> (viProxy.Text & viProxy.SubItems(1).Text & viProxy.SubItems(2).Text).ToLower Then
+                ElseIf (sAddr & vbTab & sPort & vbTab & sUser).ToLower <> (viProxy.Text & vbTab & viProxy.SubItems(1).Text & vbTab & viProxy.SubItems(2).Text).ToLower Then
                     MsgBox("This proxy server already exists, please input another.", MsgBoxStyle.Information)
                     tbAddr.Focus()
                 Else

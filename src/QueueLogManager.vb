@@ -6,7 +6,7 @@ Public Class QueueLogManager
 
     Private Sub Buttons_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bOpenFile.Click, bResend.Click, bDel.Click, bFRR.Click
         ' Outside a build whose start path ends in "Debug", any error is skipped and the next line
-        ' runs; in Debug builds errors are raised.
+        ' runs, but a failed delete or re-queue ends the click; in Debug builds errors are raised.
         If Not startPath Like "*Debug" Then On Error Resume Next
         Dim n As String = CType(sender, Control).Name
         If n <> "bOK" Then
@@ -25,6 +25,7 @@ Public Class QueueLogManager
             Case "bDel"
                 If MsgBox("Are you sure you want to permanently delete the selected log?", MsgBoxStyle.OkCancel Or MsgBoxStyle.Question) = MsgBoxResult.Cancel Then Exit Sub
                 ss.Modify("DELETE FROM queuelog WHERE sn = " & lv.SelectedItems(0).Text)
+                If Err.Number <> 0 Then Exit Sub
                 lv.Items.Remove(lv.SelectedItems(0))
             Case "bOpenFile"
                 ' Open Email File
@@ -57,7 +58,9 @@ Public Class QueueLogManager
                             ' row planned for now, with times, account, reason and counters
                             ' cleared.
                             Dim sql As String = "INSERT INTO queuelog(sn, plantime, starttime, endtime, account, subject, file, state, reason, times, obofailed) SELECT " & sn & ", '" & Format(Now, "yyyy-MM-dd HH:mm") & "', '', '', '', subject, file, 'Q', '', 0, '' FROM queuelog WHERE sn = " & lv.SelectedItems(0).Text
+                            Err.Clear()
                             ss.Modify(sql)
+                            If Err.Number <> 0 Then Exit Sub
                         End If
 
                         Filter()
@@ -118,6 +121,8 @@ Public Class QueueLogManager
         lv.Items.Clear()
         lv.ListViewItemSorter = Nothing
         Dim r As SQLite.SQLiteDataReader = ss.RetrieveSet(sql)
+        ' A failed query leaves the list empty; its missing reader would be read for ever.
+        If Err.Number <> 0 Then Exit Sub
         If r.HasRows Then
             Dim li As ListViewItem
 
@@ -163,6 +168,7 @@ Public Class QueueLogManager
                 End Select
             End While
         End If
+        r.Close()
         lv.ListViewItemSorter = New ListViewItemComparer(0, SortOrder.Ascending)
         ' Selecting the first row raises SelectedIndexChanged, which sets the button states.
         If lv.Items.Count > 0 Then lv.Items(0).Selected = True

@@ -81,12 +81,13 @@ Public Class SMTPEditor
       Case "tbPort"
         If tbPort.Text.Length = 0 Then Exit Sub
 
-        ' IsNumeric accepts text such as "25.0" or " 25", hence the extra dot and space checks.
+        ' IsNumeric accepts text such as "25.0", "2,525" or " 25", hence the extra dot, comma and
+        ' space checks.
         ' Empty text is allowed while typing; Check rejects it on save.
         If tbPort.Text.Length <= 5 Then
 
           If IsNumeric(tbPort.Text) Then
-            If CInt(tbPort.Text) >= 1 And CInt(tbPort.Text) <= 65535 And tbPort.Text.IndexOf(".") <= -1 And tbPort.Text.IndexOf(" ") <= -1 Then Exit Sub
+            If CInt(tbPort.Text) >= 1 And CInt(tbPort.Text) <= 65535 And tbPort.Text.IndexOf(".") <= -1 And tbPort.Text.IndexOf(",") <= -1 And tbPort.Text.IndexOf(" ") <= -1 Then Exit Sub
           End If
 
         End If
@@ -209,6 +210,8 @@ Public Class SMTPEditor
     Save = False
 
     If Check() = False Then Exit Function
+    ' What Check skipped is cleared, so Err tells only of a failed write below.
+    Err.Clear()
 
     ' Tab-separated record kept in the list item's Tag. InitInter reads it back by index (0
     ' server, 1 port, 2 protocol, 3 auth, 4 user, 5 password, 6 display name, 7 email, 8-9
@@ -226,6 +229,7 @@ Public Class SMTPEditor
         IIf(cbAuth.Checked, "Y", "N").ToString & "', '" & tbUser.Text.Trim.Replace("'", "''") & "', '" & tbPasswd.Text.Trim.Replace("'", "''") & "', '" & _
         tbDisp.Text.Trim.Replace("'", "''") & "', '" & tbEmail.Text.Trim.Replace("'", "''") & "', '" & tbRRRDisp.Text.Trim.Replace("'", "''") & "', '" & tbRRREmail.Text.Trim.Replace("'", "''") & "', '" & _
         tbSDisp.Text.Trim.Replace("'", "''") & "', '" & tbSEmail.Text.Trim.Replace("'", "''") & "', '" & tbRRDisp.Text.Trim.Replace("'", "''") & "', '" & tbRREmail.Text.Trim.Replace("'", "''") & "'")
+      If Err.Number <> 0 Then Exit Function
 
       oLVI = Main.lvSMTPs.Items.Add(tbServer.Text.Trim)
       oLVI.SubItems.Add(tbPort.Text)
@@ -254,6 +258,7 @@ Public Class SMTPEditor
         " WHERE LOWER(email) = '" & oLVI.SubItems(2).Text.ToLower.Replace("'", "''") & "'"
 
       ss.Modify(sSQL)
+      If Err.Number <> 0 Then Exit Function
 
       ' Related records follow only a real change of address; a change of letter case alone is
       ' skipped.

@@ -38,7 +38,10 @@ Module Searcher
             folder = ""
             ' The folder list is read again on every pass, so changes to the emails table apply
             ' from the next pass.
+            Err.Clear()
             dr = ss.RetrieveSet("SELECT folder FROM emails")
+            ' A failed query skips the pass, as the reader left in dr would be read for ever.
+            If Err.Number <> 0 Then Threading.Thread.Sleep(10000) : Continue Do
             With dr
                 If .HasRows Then
 
@@ -130,6 +133,9 @@ Module Searcher
 
                                 '# Process Schedule
                                 '# Prevent Sending 19 Diff
+                                ' A date or number that fails to convert below resumes into its
+                                ' Then block; DoSendThis skips the schedule when Err is set.
+                                Err.Clear()
                                 Select Case Right
                                     Case "Yearly"
                                         ' The timer is "MM-dd HH:mm" and is compared as text, so
@@ -279,6 +285,7 @@ Module Searcher
 
                                 '# Send This Queue
 DoSendThis:
+                                If Err.Number <> 0 Then Continue For
 
                                 '# Verify By Filename and Reference SN
                                 If ss.Count("queuelog", "LOWER(file) = '" & f1.FullName.ToLower.Replace("'", "''") & "' AND plantime = '" & Format(Now(), "yyyy-MM-dd HH:mm") & "'") < 1 Then

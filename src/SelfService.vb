@@ -469,6 +469,7 @@ Module SelfService
                             If Not InStrings(oneArr(1), New String() {"First", "Second", "Third", "Fourth", "Fifth", "Last"}) Then
                                 GoTo BadSche
                             End If
+                            If Not IsNumeric(oneArr(2)) Then GoTo BadSche
                             num = oneArr(2)
                             If num < 0 Or num > 6 Then
                                 GoTo BadSche
@@ -481,6 +482,7 @@ Module SelfService
                         If oneArr.Length <> 3 Then
                             GoTo BadSche
                         End If
+                        If Not IsNumeric(oneArr(1)) Then GoTo BadSche
                         num = oneArr(1)
                         If num < 0 Or num > 6 Then
                             GoTo BadSche

@@ -9,6 +9,8 @@ Partial Public Class Splash
         InitializeComponent()
         Dim x86 As String = Nothing
         startPath = Application.StartupPath
+        ' A copy that fails, as in a folder the user may not write to, keeps the installed build.
+        If Not startPath Like "*Debug" Then On Error Resume Next
         ' ProgramFiles(x86) exists only on 64-bit Windows; when it is missing or empty, the 32-bit
         ' SQLite build is copied over System.Data.SQLite.dll instead.
         x86 = Environment.GetEnvironmentVariable("ProgramFiles(x86)")

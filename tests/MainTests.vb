@@ -78,13 +78,20 @@ Public Class MainTests
             Assert.Equal("Recipient Information", m.lvMacros.Items(0).SubItems(2).Text)
             Assert.Equal("My Information", m.lvMacros.Items(13).SubItems(2).Text)
             ' A duplicate name is refused, then the macro is added.
+            Dim refused As String = ""
             Dim texts As List(Of String) = Answer("OK", Sub() WhenShown(Of MacroEditor)(Sub(ed)
                                                                                          ed.tbName.Text = "My Full Name" : ed.tbText.Text = "x"
                                                                                          ed.bSC.PerformClick()
                                                                                          ed.tbName.Text = "Company" : ed.tbText.Text = "ACME Ltd"
+                                                                                         ' A write the database refuses keeps the editor open and the list as it was.
+                                                                                         ss.Modify("CREATE TRIGGER refuse BEFORE INSERT ON macros BEGIN SELECT RAISE(ABORT, 'busy'); END")
+                                                                                         ed.bSC.PerformClick()
+                                                                                         refused = ed.Visible & " " & m.lvMacros.Items.Count
+                                                                                         ss.Modify("DROP TRIGGER refuse")
                                                                                          ed.bSC.PerformClick()
                                                                                      End Sub, Sub() Click(m.bMAdd)))
             Assert.Equal({"This macro already exists, please change it and try again."}, texts)
+            Assert.Equal("True 14", refused)
             Assert.Equal("ACME Ltd", ss.Retrieve1V("SELECT text FROM macros WHERE name = 'Company' AND preset = 'N'"))
             Assert.Equal(15, m.lvMacros.Items.Count)
             m.lvMacros.Items(14).Selected = True

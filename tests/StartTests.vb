@@ -14,6 +14,14 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub SplashOpensWhenItsCopyFails()
+        ' The runner's folder has no SQLite builds to copy, so the copy fails as in a protected folder.
+        Using s As New Splash()
+            Assert.Equal(Application.StartupPath, startPath)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub StartRefusesAMissingOrBrokenDatabase()
         Dim db As New TSSIFL.Db.SQLiteService With {.DbFile = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N")) & "\amsfe.db"}
         Assert.False(db.Connect())

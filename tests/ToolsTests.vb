@@ -30,7 +30,8 @@ Public Class ToolsTests
         NewDb()
         Dim folder As String = NewFolder()
         For Each bad As String In {"Hourly 08:00", "Daily08:00", "Weekly 7 08:00", "Monthly 32 08:00", "Monthly Sixth 1 08:00", "Monthly LastDay 25:00",
-                                   "Yearly 02-30 08:00", "Specific 2026-13-01 08:00", "Daily 08:00*5 2", "Daily 08:00*30 4", "Daily 08:00*30"}
+                                   "Yearly 02-30 08:00", "Specific 2026-13-01 08:00", "Daily 08:00*5 2", "Daily 08:00*30 4", "Daily 08:00*30",
+                                   "Weekly Mon 08:00", "Monthly First Mon 08:00"}
             Dim f As String = WriteIni(folder, "s.ini", "Hi", "Subject=S", "Schedule=" & bad, "To=a@example.com")
             Assert.Equal(f & vbNewLine & "Invalid schedule - '" & bad & "'.", FileChecker(f))
         Next
@@ -55,6 +56,7 @@ Public Class ToolsTests
             ss.Modify("UPDATE queuelog SET reason = 'Mailbox full' WHERE sn = 3")
             ss.Modify("UPDATE queuelog SET plantime = '2000-01-01 08:00' WHERE sn > 1")
             Dim rows As String = "", failures As String = "", texts As New List(Of String)
+            Dim open As Integer = Data.SQLite.SQLiteConnection.OpenCount - Data.SQLite.SQLiteConnection.CloseCount
             WhenShown(Of QueueLogManager)(Sub(q)
                                               q.dtpF.Value = New Date(1999, 1, 1)
                                               rows = String.Join(",", q.lv.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text & ":" & i.SubItems(7).Text))
@@ -65,6 +67,8 @@ Public Class ToolsTests
                                               texts = Answer("OK", Sub() Click(q.bResend))
                                               q.Close()
                                           End Sub, Sub() Click(m.llLog))
+            ' Each reload closes its reader and the connection with it.
+            Assert.Equal(open, Data.SQLite.SQLiteConnection.OpenCount - Data.SQLite.SQLiteConnection.CloseCount)
             Assert.Equal("Queued one:Queue,Sent one:Success,Failed one:Failure", rows)
             Assert.Equal("Failed one", failures)
             Assert.Equal({"This email had been sent (partial) successfully, are you sure you want to resend it?", "This email has been added to the queue again."}, texts)

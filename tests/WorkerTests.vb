@@ -40,7 +40,8 @@ Public Class WorkerTests
             {"Daily " & n.AddMinutes(-30).ToString("HH:mm") & "*15 2", True},
             {"Daily " & n.AddMinutes(-30).ToString("HH:mm") & "*10 2", False},
             {"Specific " & n.AddMinutes(-20).ToString("yyyy-MM-dd HH:mm") & "*10 2", True},
-            {"Daily " & n.AddMinutes(-5).ToString("HH:mm") & "|Daily " & t, True}}
+            {"Daily " & n.AddMinutes(-5).ToString("HH:mm") & "|Daily " & t, True},
+            {"Yearly 02-29 " & n.AddMinutes(-30).ToString("HH:mm") & "*15 1", False}}
         Dim folder As String = NewFolder(), files As New Dictionary(Of String, String)
         For Each s As String In forms.Keys
             files(s) = WriteIni(folder, "f" & files.Count & ".ini", "Hi", "Subject=" & s, "Schedule=" & s, "To=a@example.com")
@@ -178,6 +179,18 @@ Public Class WorkerTests
         Assert.True(Directory.Exists(pics))
         Assert.Empty(Directory.GetFiles(pics))
         Assert.False(File.Exists(f))
+    End Sub
+
+    <Fact>
+    Public Sub FailedQueueQueryWaitsForTheNextPass()
+        NewSender(2525)
+        ' Without its database file the queue query fails on every pass.
+        File.Delete(Path.Combine(startPath, "amsfe.db"))
+        Dim th As New Threading.Thread(AddressOf Emailer.Start) With {.IsBackground = True}
+        th.Start()
+        Threading.Thread.Sleep(2000)
+        th.Abort()
+        Assert.True(th.Join(5000))
     End Sub
 
     <Fact>
