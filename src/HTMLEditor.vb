@@ -318,6 +318,8 @@ Public Class HTMLEditor
         Next
 
         drMacro = ss.RetrieveSet("SELECT name, text, category, preset FROM macros")
+        ' A failed query stops here, as its missing reader would be read for ever.
+        If Err.Number <> 0 Then Exit Sub
 
         With drMacro
             If .HasRows Then

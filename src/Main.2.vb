@@ -22,6 +22,8 @@ Partial Public Class Main
         ' The fields are those of SelectSMTP, in its order, so a Tag is the record TestSMTP takes.
         Dim r As SQLiteDataReader = ss.RetrieveSet("SELECT server, port, protocol, auth, IFNULL(user, ''), IFNULL(passwd, ''), IFNULL(dname, ''), email, " & _
             "IFNULL(receiptname, ''), IFNULL(receiptemail, ''), IFNULL(sendername, ''), IFNULL(senderemail, ''), IFNULL(replyname, ''), IFNULL(replyemail, '') FROM smtps")
+        ' A failed query stops here, as its missing reader would be read for ever.
+        If Err.Number <> 0 Then Exit Sub
         With r
             If .HasRows Then
                 Dim newItem As ListViewItem
@@ -183,6 +185,8 @@ Partial Public Class Main
         If Not startPath Like "*Debug" Then On Error Resume Next
         clb.Items.Clear()
         Dim r As SQLiteDataReader = ss.RetrieveSet("SELECT folder FROM emails")
+        ' A failed query stops here, as its missing reader would be read for ever.
+        If Err.Number <> 0 Then Exit Sub
         While r.Read
             clb.Items.Add(r.GetValue(0).ToString)
         End While
@@ -255,6 +259,8 @@ Partial Public Class Main
         If Not startPath Like "*Debug" Then On Error Resume Next
         lvMacros.Items.Clear()
         Dim r As SQLiteDataReader = ss.RetrieveSet(S_MACROS)
+        ' A failed query stops here, as its missing reader would be read for ever.
+        If Err.Number <> 0 Then Exit Sub
         Dim newItem As ListViewItem
         While r.Read
             newItem = lvMacros.Items.Add(r.GetValue(0).ToString)
@@ -319,6 +325,8 @@ Partial Public Class Main
         ' With no sorter the rows stay in query order, so Items(0) is the first row returned.
         lvProxies.ListViewItemSorter = Nothing
         Dim r As SQLiteDataReader = ss.RetrieveSet("SELECT server, port, protocol, auth, user, passwd FROM proxies")
+        ' A failed query stops here, as its missing reader would be read for ever.
+        If Err.Number <> 0 Then Exit Sub
         With r
             If .HasRows Then
                 Dim newItem As ListViewItem

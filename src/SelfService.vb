@@ -699,7 +699,10 @@ BadSche:
                             "IFNULL(passwd, '') AS col" & _
                        " FROM proxies" & _
                        " WHERE col <> '" & defProxy.Replace("'", "''") & "'"
+            Err.Clear()
             Dim sdr As SQLite.SQLiteDataReader = ss.RetrieveSet(proxySql)
+            ' A failed query stops here, as its missing reader would be read for ever.
+            If Err.Number <> 0 Then Return retProxy
             With sdr
                 If .HasRows Then
                     Do While .Read
@@ -756,7 +759,10 @@ BadSche:
             If TestSMTP(sRet, proxy) Then
                 retSMTP = sRet
             Else
+                Err.Clear()
                 Dim sdr As SQLite.SQLiteDataReader = ss.RetrieveSet(smtpSql & " WHERE email <> '" & defSMTP.Replace("'", "''") & "'")
+                ' A failed query stops here, as its missing reader would be read for ever.
+                If Err.Number <> 0 Then Return retSMTP
                 With sdr
                     If .HasRows Then
                         Do While .Read
@@ -894,7 +900,10 @@ BadSche:
             .Subject = .Subject.Replace("{Short Date Time}", Format(Now, "d") & " " & Format(Now, "t"))
 
             ' Replace normal macros
+            Err.Clear()
             Dim sdr As SQLite.SQLiteDataReader = ss.RetrieveSet("SELECT name, text, category, preset FROM macros WHERE preset = 'N'")
+            ' A failed query stops here, as its missing reader would be read for ever.
+            If Err.Number <> 0 Then Exit Sub
             If sdr.HasRows Then
                 Do While sdr.Read
                     .Body = .Body.Replace("{" & sdr.GetValue(0).ToString & "}", sdr.GetValue(1).ToString)
