@@ -195,13 +195,11 @@ Public Class WorkerTests
 
     <Fact>
     Public Sub FreeLicenseStopsAtFiftyAMonth()
-        NewDb()
+        NewSender(2525)
         Dim month As String = Format(Now, "yyyyMM")
         My.Settings.offers = ",201901|50," & month & "|49"
         UpdateSpent()
         Assert.Equal(",201901|50," & month & "|50", My.Settings.offers)
-        AddSmtpAccount(2525, "sam@example.com")
-        defSMTP = "sam@example.com"
         Dim f As String = WriteIni(NewFolder(), "q.ini", "Hi", "Subject=Over quota", "To=a@example.com")
         Queue.Add(f, "Over quota")
         Dim texts As List(Of String) = Answer("No", Sub() RunWorker(AddressOf Emailer.Start, 5000))
