@@ -4,8 +4,6 @@ Imports System.Net.Mail
 Partial Public Class Main
     Inherits System.Windows.Forms.Form
 
-    'Required by the Windows Form Designer
-
     Private Sub Help_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmiHHelp.Click, tsmiHRecommend.Click, tsmiHSupport.Click, tsmiHHome.Click, tsmiHFAQ.Click, tsmiHBlog.Click, tsmiHLatest.Click, tsmiHAbout.Click
         ' Outside a path ending in "Debug", any error skips to the next statement instead of being
         ' raised, so these menu actions fail silently.
