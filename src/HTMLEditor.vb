@@ -58,8 +58,7 @@ Public Class HTMLEditor
                     .FileName = "html-email-content-" & Format(Now, "yyyyMMdd")
                 End With
                 Select Case sfd.ShowDialog()
-                    ' This accepts DialogResult.OK (1) or Yes (6).
-                    Case 1, 6
+                    Case DialogResult.OK, DialogResult.Yes
                         ' Encoding.Unicode writes UTF-16 with a byte order mark.
                         Dim sw As New StreamWriter(sfd.FileName, False, System.Text.Encoding.Unicode)
                         ' Content is taken from the visible tab, because the other views are only
@@ -170,7 +169,7 @@ Public Class HTMLEditor
     Private Sub Me_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
         If Not startPath Like "*Debug" Then On Error Resume Next
         ' The tab control sits 9 px below the toolbar with 9 px side and bottom margins.
-        tc.Location = New Size(9, ts.Top + ts.Height + 9)
+        tc.Location = New Point(9, ts.Top + ts.Height + 9)
         tc.Size = New Size(Me.ClientSize.Width - 18, Me.ClientSize.Height - tc.Top - 9)
 
         ' 28 px is left for the tab headers. Source and preview start at the top, so they add back
@@ -262,9 +261,9 @@ Public Class HTMLEditor
                         End If
                     Case 2
                         If _lastTab = 0 Then
-                            wbPreview.DocumentText() = wbDesign.DocumentText
+                            wbPreview.DocumentText = wbDesign.DocumentText
                         Else
-                            wbPreview.DocumentText() = tbSource.Text
+                            wbPreview.DocumentText = tbSource.Text
                         End If
                 End Select
         End Select
@@ -299,7 +298,7 @@ Public Class HTMLEditor
         wbDesign.AllowNavigation = True
 
         tbSource.Text = wbDesign.DocumentText
-        wbPreview.DocumentText() = wbDesign.DocumentText
+        wbPreview.DocumentText = wbDesign.DocumentText
 
         cbFontName.Text = defFont
         ' If the value matches a list item, it is selected and SelectedIndexChanged runs the

@@ -96,9 +96,7 @@ Partial Public Class Main
                     MsgBox("Please select the SMTP account(s) before deleting.", vbOKOnly Or vbInformation)
                     Exit Sub
                 End If
-                ' vbOKCancel (1) Or vbAbortRetryIgnore (2) gives 3, the Yes/No/Cancel button set,
-                ' so the box really offers Yes and the comparison with vbYes can succeed.
-                If MsgBox("Are you sure you want to permanently delete the selected SMTP account(s)?", vbOKCancel Or vbQuestion Or vbAbortRetryIgnore) <> vbYes Then Exit Sub
+                If MsgBox("Are you sure you want to permanently delete the selected SMTP account(s)?", vbYesNoCancel Or vbQuestion) <> vbYes Then Exit Sub
                 Dim delStr As String = "DELETE FROM smtps WHERE LOWER(email) IN('"
                 For Each item As ListViewItem In lvSMTPs.SelectedItems
                     ' Quotes are doubled to fit the SQL literal, and the address is lowered to
@@ -405,9 +403,7 @@ Partial Public Class Main
                     MsgBox("Please select the proxy server(s) before deleting.", vbOKOnly Or vbInformation)
                     Exit Sub
                 End If
-                ' This uses the same 1 Or 2 = 3 button set as the SMTP delete, so only Yes goes
-                ' on.
-                If MsgBox("Are you sure you want to permanently delete the selected proxy server(s)?", vbOKCancel Or vbQuestion Or vbAbortRetryIgnore) <> vbYes Then Exit Sub
+                If MsgBox("Are you sure you want to permanently delete the selected proxy server(s)?", vbYesNoCancel Or vbQuestion) <> vbYes Then Exit Sub
                 ' A row matches on server (ignoring case), port and user, which are the three
                 ' columns the list shows. The port is inserted as an unquoted number.
                 For Each item As ListViewItem In lvProxies.SelectedItems
@@ -626,8 +622,6 @@ Partial Public Class Main
 #Region "Labels"
 
     Private Sub Labels_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lStart.Click, lEmails.Click, lInterfaces.Click, lMacros.Click, lSMTPs.Click, lProxies.Click, lPreferences.Click
-        If Not startPath Like "*Debug" Then On Error Resume Next
-        lInterfaces.BackColor = Color.FromArgb(0, 102, 0)
         If Not startPath Like "*Debug" Then On Error Resume Next
         Dim nowLabel As Control = CType(sender, Control)
         ' Every label is reset first, so only the clicked one stays highlighted.

@@ -23,7 +23,7 @@ Public Class SMTPEditor
     If Not startPath Like "*Debug" Then On Error Resume Next
 
     ' Dispatch is by control name, so renaming the buttons breaks it.
-    Select Case (CType(sender, Control)).Name
+    Select Case CType(sender, Control).Name
       Case "bSA"
         ' After Save & Add the form is in add mode, so the next save inserts even if the form was
         ' opened to edit.
@@ -77,7 +77,7 @@ Public Class SMTPEditor
   Private Sub Editors_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbPort.TextChanged, tbUser.TextChanged, tbEmail.TextChanged, tbDisp.TextChanged
     If Not startPath Like "*Debug" Then On Error Resume Next
 
-    Select Case (CType(sender, Control)).Name
+    Select Case CType(sender, Control).Name
       Case "tbPort"
         If tbPort.Text.Length = 0 Then Exit Sub
 

@@ -31,11 +31,11 @@ Module SelfService
         defSMTP = ov.GetAppSetting("DEFAULT_SMTP")
         defProxy = ov.GetAppSetting("DEFAULT_PROXY")
         ' Only an exact "Y" gives True. A missing value or a lowercase "y" gives False.
-        useProxy = IIf(ov.GetAppSetting("USE_PROXY") = "Y", True, False)
+        useProxy = ov.GetAppSetting("USE_PROXY") = "Y"
         defFont = ov.GetAppSetting("DEFAULT_FONT")
         defSize = ov.GetAppSetting("DEFAULT_SIZE")
         startPos = ov.GetAppSetting("START_POS")
-        ccMe = IIf(ov.GetAppSetting("CC_ME") = "Y", True, False)
+        ccMe = ov.GetAppSetting("CC_ME") = "Y"
         ccEmail = ov.GetAppSetting("CC_EMAIL")
         tryTimes = ov.GetAppSetting("TRY_TIMES")
         tryInterval = ov.GetAppSetting("TRY_INTERVAL")
@@ -52,10 +52,10 @@ Module SelfService
             ' Only replies of 3 to 9 characters count as a version string. An empty reply or a
             ' page of text gets the connection message instead.
             If strVer.Length > 2 And strVer.Length < 10 Then
-                ' Any accepted reply other than the literal "2.0" is treated as a new version. No
-                ' numeric comparison is made.
-                If Not strVer = "2.0" Then
-                    If MsgBox("New version found, please click <OK> to exit AMSFE, view the update and download the latest version, to abandon upgrading, please click <Cancel>.", CType(vbOKCancel + vbQuestion + vbMsgBoxSetForeground, MsgBoxStyle)) = MsgBoxResult.Ok Then
+                ' Any accepted reply other than MAIN_VER is treated as a new version. No numeric
+                ' comparison is made.
+                If Not strVer = MAIN_VER Then
+                    If MsgBox("New version found, please click <OK> to exit AMSFE, view the update and download the latest version, to abandon upgrading, please click <Cancel>.", vbOKCancel + vbQuestion + vbMsgBoxSetForeground) = MsgBoxResult.Ok Then
                         OpenRes(My.Settings.u_updates)
                         OpenRes(My.Settings.u_installer)
                         ' The flag is set before Exit, so it is already set while the application
