@@ -29,12 +29,12 @@ Public Sub Start()
   ' background loop.
   If Not Declarer.startPath Like "*Debug" Then On Error Resume Next
 
-  Dim sn As SQLite.SQLiteDataReader
+  Dim queued As SQLite.SQLiteDataReader
   Dim proxy As String = String.Empty
   Dim mail As TMailMessage
   Dim file As FileInfo
   Dim xmlDoc As New XmlDocument
-  Dim qfile, xmlEle, subnode As XmlElement
+  Dim root, xmlEle, subnode As XmlElement
   Dim mail_priority As String = String.Empty
   Dim aa, att As String()
   Dim empty_folders As String
@@ -42,14 +42,14 @@ Public Sub Start()
   Dim the_subject As String = String.Empty
   Dim reader As StreamReader
   Dim byOne As Boolean = False, delAfter As Boolean = False
-  Dim bdrs As Net.Mail.MailAddressCollection
+  Dim recips As Net.Mail.MailAddressCollection
   Dim the_to As String = String.Empty
   Dim the_cc As String = String.Empty
   Dim the_bcc As String = String.Empty
   Dim att_folders As String = String.Empty
   Dim mail_content As String = String.Empty
-  Dim feedback As Integer = 0
-  Dim terror As String = String.Empty
+  Dim sentCount As Integer = 0
+  Dim failedRecips As String = String.Empty
   Dim hasShowLimit As Boolean = False
   
   ' This runs until Shutdown aborts the thread, one pass per minute because of the sleep at
@@ -97,15 +97,15 @@ Public Sub Start()
     ' minutes. With tryTimes 3, that allows four attempts in all. The text comparison of endtime
     ' works because this format sorts in time order.
     Err.Clear()
-    sn = ss.RetrieveSet("SELECT sn, file, subject FROM queuelog WHERE state = 'Q' OR (state = 'F' AND times < " & (Declarer.tryTimes + 1).ToString & " AND endtime < '" & Format(Now.AddMinutes(-Declarer.tryInterval), "yyyy-MM-dd HH:mm:ss") & "')")
-    ' A failed query waits for the next pass, as the reader left in sn would be read for ever.
+    queued = ss.RetrieveSet("SELECT sn, file, subject FROM queuelog WHERE state = 'Q' OR (state = 'F' AND times < " & (Declarer.tryTimes + 1).ToString & " AND endtime < '" & Format(Now.AddMinutes(-Declarer.tryInterval), "yyyy-MM-dd HH:mm:ss") & "')")
+    ' A failed query waits for the next pass, as the reader left in queued would be read for ever.
     If Err.Number <> 0 Then GoTo outSend
-    If sn.HasRows Then
+    If queued.HasRows Then
       If Declarer.useProxy Then
         proxy = SelfService.SelectProxy
         If proxy.Length < 1 Then
           MsgBox("You have unsent emails, but there is no available proxy server for connecting to your SMTP server.", MsgBoxStyle.Exclamation)
-          sn.Close()
+          queued.Close()
           GoTo outSend
         End If
       Else
@@ -115,22 +115,22 @@ Public Sub Start()
       _account = SelfService.SelectSMTP(proxy)
       If _account.Length < 1 Then
         MsgBox("You have unsent emails, but there is no available SMTP account for sending them.", MsgBoxStyle.Exclamation)
-        sn.Close()
+        queued.Close()
         GoTo outSend
       End If
       ' The account is tab-separated. Indexes 6 to 13 are read below, so it must have at least 14
       ' fields.
       _fields = Split(_account, vbTab)
-      While sn.Read
+      While queued.Read
         ' These are declared outside the loop, so each row must clear them or it inherits the
         ' previous row's values.
-        the_to = "" : the_cc = "" : the_bcc = "" : att_folders = "" : empty_folders = "" : mail_content = "" : the_body = "" : the_subject = "" : feedback = 0 : _curSN = 0
+        the_to = "" : the_cc = "" : the_bcc = "" : att_folders = "" : empty_folders = "" : mail_content = "" : the_body = "" : the_subject = "" : sentCount = 0 : _curSN = 0
         ' A new instance per row. WithEvents rebinds the error handler to it.
         _smtp = New SMTP
         ' A failed connect leaves the row's state untouched, so it is picked up again on a later
         ' pass.
         If Not SelfService.ConnectSMTP(_smtp, _account, proxy) Then Continue While
-        _curSN = CType(sn.GetValue(0), Integer)
+        _curSN = CType(queued.GetValue(0), Integer)
         ' State 'P' marks the row as in progress until an end state is written.
         ss.Modify("UPDATE queuelog SET starttime = '" & Format(Now, "yyyy-MM-dd HH:mm:ss") & "', account = '" & _fields(7).Replace("'", "''") & "', state = 'P' WHERE sn = " & _curSN)
         mail = New TMailMessage
@@ -173,14 +173,14 @@ Public Sub Start()
               .ReplyTo = New MailAddress(_fields(7))
             End If
           End If
-          .Subject = sn.GetValue(2).ToString
+          .Subject = queued.GetValue(2).ToString
           the_subject = .Subject
-          file = New FileInfo(sn.GetValue(1).ToString)
+          file = New FileInfo(queued.GetValue(1).ToString)
           ' Any extension other than .xml is read as an INI definition.
           If file.Extension.ToLower = ".xml" Then
             xmlDoc.Load(file.FullName)
-            qfile = xmlDoc.Item("XML_DIZ_INFO")
-            xmlEle = qfile.Item("AMSFE_Email_Definition")
+            root = xmlDoc.Item("XML_DIZ_INFO")
+            xmlEle = root.Item("AMSFE_Email_Definition")
             subnode = xmlEle.Item("Mail_Type")
             If subnode Is Nothing Then
               .IsBodyHtml = False
@@ -237,7 +237,7 @@ Public Sub Start()
             ' itself, between the first <BEGIN> and the <END> after it. Without both markers, the
             ' whole file is used.
             If Not FileIO.FileSystem.FileExists(mail_content) Then
-              reader = New StreamReader(sn.GetValue(1).ToString, System.Text.Encoding.Default)
+              reader = New StreamReader(queued.GetValue(1).ToString, System.Text.Encoding.Default)
               mail_content = reader.ReadToEnd
               reader.Close()
               If mail_content.IndexOf("<BEGIN>") > -1 And mail_content.IndexOf("<END>") > -1 Then
@@ -251,32 +251,32 @@ Public Sub Start()
           If the_to.Length > 0 Then
             ' Each recipient field may be a path to a list file or an inline address string.
             If FileIO.FileSystem.FileExists(the_to) Then
-              bdrs = SelfService.GetRecipientsFromFile(the_to)
+              recips = SelfService.GetRecipientsFromFile(the_to)
             Else
-              bdrs = SelfService.GetRecipientsFromString(the_to)
+              recips = SelfService.GetRecipientsFromString(the_to)
             End If
-            For Each mk As System.Net.Mail.MailAddress In bdrs
-              .To.Add(mk)
+            For Each addr As System.Net.Mail.MailAddress In recips
+              .To.Add(addr)
             Next
           End If
           If the_cc.Length > 0 Then
             If FileIO.FileSystem.FileExists(the_cc) Then
-              bdrs = SelfService.GetRecipientsFromFile(the_cc)
+              recips = SelfService.GetRecipientsFromFile(the_cc)
             Else
-              bdrs = SelfService.GetRecipientsFromString(the_cc)
+              recips = SelfService.GetRecipientsFromString(the_cc)
             End If
-            For Each mk As System.Net.Mail.MailAddress In bdrs
-              .CC.Add(mk)
+            For Each addr As System.Net.Mail.MailAddress In recips
+              .CC.Add(addr)
             Next
           End If
           If the_bcc.Length > 0 Then
             If FileIO.FileSystem.FileExists(the_bcc) Then
-              bdrs = SelfService.GetRecipientsFromFile(the_bcc)
+              recips = SelfService.GetRecipientsFromFile(the_bcc)
             Else
-              bdrs = SelfService.GetRecipientsFromString(the_bcc)
+              recips = SelfService.GetRecipientsFromString(the_bcc)
             End If
-            For Each mk As System.Net.Mail.MailAddress In bdrs
-              .Bcc.Add(mk)
+            For Each addr As System.Net.Mail.MailAddress In recips
+              .Bcc.Add(addr)
             Next
           End If
           If .Receipt Then
@@ -344,22 +344,22 @@ Public Sub Start()
           ' in To.
           If byOne Then
             ' One by one
-            bdrs = New Net.Mail.MailAddressCollection
-            For Each mk As System.Net.Mail.MailAddress In .To
-              bdrs.Add(mk)
+            recips = New Net.Mail.MailAddressCollection
+            For Each addr As System.Net.Mail.MailAddress In .To
+              recips.Add(addr)
             Next
-            For Each mk As System.Net.Mail.MailAddress In .CC
-              bdrs.Add(mk)
+            For Each addr As System.Net.Mail.MailAddress In .CC
+              recips.Add(addr)
             Next
-            For Each mk As System.Net.Mail.MailAddress In .Bcc
-              bdrs.Add(mk)
+            For Each addr As System.Net.Mail.MailAddress In .Bcc
+              recips.Add(addr)
             Next
             .CC.Clear()
             .Bcc.Clear()
-            terror = ""
-            For Each mk As System.Net.Mail.MailAddress In bdrs
+            failedRecips = ""
+            For Each addr As System.Net.Mail.MailAddress In recips
               .To.Clear()
-              .To.Add(mk)
+              .To.Add(addr)
               ' Body and subject are restored on each pass because MacrosReplace changes them for
               ' each recipient.
               .Body = the_body
@@ -370,12 +370,12 @@ Public Sub Start()
                 .CC.Add(New MailAddress(Declarer.ccEmail))
               End If
               If _smtp.SendMsg(mail) Then
-                feedback += 1
+                sentCount += 1
               Else
                 If .To.Item(0).DisplayName.Length < 1 Then
-                  terror &= .To.Item(0).Address & ","
+                  failedRecips &= .To.Item(0).Address & ","
                 Else
-                  terror &= .To.Item(0).DisplayName & "|" & .To.Item(0).Address & ","
+                  failedRecips &= .To.Item(0).DisplayName & "|" & .To.Item(0).Address & ","
                 End If
               End If
               _smtp.Disconnect()
@@ -384,17 +384,17 @@ Public Sub Start()
               System.Threading.Thread.Sleep(Declarer.oboInterval * 1000)
               SelfService.ConnectSMTP(_smtp, _account, proxy)
             Next
-            If terror.Length > 0 Then terror = terror.Substring(0, terror.Length - 1)
+            If failedRecips.Length > 0 Then failedRecips = failedRecips.Substring(0, failedRecips.Length - 1)
             ' If no recipient succeeded the state is F, if some succeeded it is A, and if all
             ' succeeded it is S. For example, 3 of 5 gives A. obofailed lists the failures
             ' comma-separated, as "name|address" when a display name exists.
             ss.Modify("UPDATE queuelog SET endtime = '" & Format(Now, "yyyy-MM-dd HH:mm:ss") & "', state = '" & _
-                      IIf(feedback < 1, "F", IIf(feedback < bdrs.Count, "A", "S")).ToString & "', times = times + 1, obofailed = '" & terror.Replace("'", "''") & "' WHERE sn = " & _curSN)
+                      IIf(sentCount < 1, "F", IIf(sentCount < recips.Count, "A", "S")).ToString & "', times = times + 1, obofailed = '" & failedRecips.Replace("'", "''") & "' WHERE sn = " & _curSN)
             ' Folders are emptied, the file is deleted and usage is updated only if at least one
             ' recipient got the mail.
-            If feedback > 0 Then
+            If sentCount > 0 Then
               SelfService.EmptyFolders(empty_folders)
-              If delAfter Then FileIO.FileSystem.DeleteFile(sn.GetValue(1).ToString)
+              If delAfter Then FileIO.FileSystem.DeleteFile(queued.GetValue(1).ToString)
               SelfService.UpdateSpent()
             End If
           Else
@@ -404,7 +404,7 @@ Public Sub Start()
             If _smtp.SendMsg(mail) Then
               ss.Modify("UPDATE queuelog SET endtime = '" & Format(Now, "yyyy-MM-dd HH:mm:ss") & "', state = 'S', times = times + 1 WHERE sn = " & _curSN)
               SelfService.EmptyFolders(empty_folders)
-              If delAfter Then FileIO.FileSystem.DeleteFile(sn.GetValue(1).ToString)
+              If delAfter Then FileIO.FileSystem.DeleteFile(queued.GetValue(1).ToString)
               SelfService.UpdateSpent()
             Else
               ss.Modify("UPDATE queuelog SET endtime = '" & Format(Now, "yyyy-MM-dd HH:mm:ss") & "', state = 'F', times = times + 1 WHERE sn = " & _curSN)
@@ -414,7 +414,7 @@ Public Sub Start()
         _smtp.Disconnect()
       End While
     End If
-    sn.Close()
+    queued.Close()
 outSend:
     ' The job waits one minute between passes, including after a quota, proxy or account stop.
     System.Threading.Thread.Sleep(60000)

@@ -312,8 +312,8 @@ Public Class HTMLEditor
         Dim cmdSQL As String = String.Empty
         Dim drMacro As SQLiteDataReader
 
-        For Each tsmiIndex As ToolStripMenuItem In tsmiMacro.DropDownItems
-            tsmiIndex.DropDownItems.Clear()
+        For Each submenu As ToolStripMenuItem In tsmiMacro.DropDownItems
+            submenu.DropDownItems.Clear()
         Next
 
         drMacro = ss.RetrieveSet("SELECT name, text, category, preset FROM macros")
@@ -345,9 +345,9 @@ Public Class HTMLEditor
             .Close()
         End With
 
-        For Each tsmiIndex As ToolStripMenuItem In tsmiMacro.DropDownItems
+        For Each submenu As ToolStripMenuItem In tsmiMacro.DropDownItems
             ' A submenu with no macros is disabled.
-            tsmiIndex.Enabled = tsmiIndex.DropDownItems.Count > 0
+            submenu.Enabled = submenu.DropDownItems.Count > 0
         Next
     End Sub
 

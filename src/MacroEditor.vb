@@ -25,10 +25,10 @@ Public Class MacroEditor
     End Sub
     Private Sub Buttons_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bSA.Click, bSC.Click
         If startPath Like "*Debug" = False Then On Error Resume Next
-        Dim hitted As Control = DirectCast(sender, Control)
+        Dim clicked As Control = DirectCast(sender, Control)
         If Save() = True Then
             ' Save and Add resets the title to "Add Macro", so the next save inserts a new row.
-            If hitted.Name = "bSA" Then
+            If clicked.Name = "bSA" Then
                 Me.Text = "Add Macro" : tbName.Text = "" : tbText.Text = "" : cbCate.SelectedIndex = 0 : tbName.Focus()
             Else
                 Close()
@@ -41,17 +41,17 @@ Public Class MacroEditor
     End Sub
     Private Function CheckData() As Boolean
         If startPath Like "*Debug" = False Then On Error Resume Next
-        Dim iX% : Dim iItem As ListViewItem
+        Dim listed% : Dim iItem As ListViewItem
 
         If tbName.Text.Trim.Length = 0 Or tbText.Text.Trim.Length = 0 Then MsgBox("Please provide [Macro Name] and [Actual Text] fields.", MsgBoxStyle.Information) : tbName.Focus() : Exit Function
         For Each iItem In Main.lvMacros.Items
-            If iItem.Text = tbName.Text.Trim Then iX = 1 : Exit For
+            If iItem.Text = tbName.Text.Trim Then listed = 1 : Exit For
         Next
 
         ' Doubling quotes keeps the name a valid SQL literal. A name found in the database or the
         ' list blocks adding; when editing, only the selected item's own name, ignoring case,
         ' passes.
-        If ss.Count("macros", "'" & tbName.Text.Trim.Replace("'", "''") & "' = name") + iX > 0 Then
+        If ss.Count("macros", "'" & tbName.Text.Trim.Replace("'", "''") & "' = name") + listed > 0 Then
             If Me.Text = "Add Macro" Then
                 MsgBox("This macro already exists, please change it and try again.", MsgBoxStyle.Information) : tbName.Focus()
                 Exit Function

@@ -76,10 +76,10 @@ Public Class QueueLogManager
                     MsgBox("No failed recipients (OBO) and reason information for this email.", MsgBoxStyle.Information)
                 Else
                     ' IIf returns Object, hence ToString.
-                    Dim msg1 As String = "* Failed Reason:" & ControlChars.NewLine & IIf(reason.Length < 1, "None", reason).ToString() & ControlChars.NewLine & ControlChars.NewLine & "* Failed Recipients (Only for One by One Mode):" & ControlChars.NewLine & IIf(FRR.Length < 1, "None", FRR).ToString()
-                    If MsgBox(msg1 & ControlChars.NewLine & ControlChars.NewLine & "Please click <OK> to copy above text.", MsgBoxStyle.OkCancel Or MsgBoxStyle.Information) = MsgBoxResult.Ok Then
+                    Dim info As String = "* Failed Reason:" & ControlChars.NewLine & IIf(reason.Length < 1, "None", reason).ToString() & ControlChars.NewLine & ControlChars.NewLine & "* Failed Recipients (Only for One by One Mode):" & ControlChars.NewLine & IIf(FRR.Length < 1, "None", FRR).ToString()
+                    If MsgBox(info & ControlChars.NewLine & ControlChars.NewLine & "Please click <OK> to copy above text.", MsgBoxStyle.OkCancel Or MsgBoxStyle.Information) = MsgBoxResult.Ok Then
                         Clipboard.Clear()
-                        Clipboard.SetText(msg1)
+                        Clipboard.SetText(info)
                     End If
                 End If
         End Select

@@ -19,7 +19,7 @@ Module Searcher
         Dim folders() As String
         Dim xDoc As New XmlDocument
         Dim dr As SQLiteDataReader
-        Dim Right As String = String.Empty
+        Dim Kind As String = String.Empty
         Dim Timer As String = String.Empty
         Dim WO_F As String = String.Empty
         Dim WO() As String
@@ -106,11 +106,11 @@ Module Searcher
                             For Each s In Schedules
 
                                 '# Get Schedule Breakdown
-                                Right = s.Split(" ")(0)
+                                Kind = s.Split(" ")(0)
                                 ' The text before the first space is the kind; the rest is the
                                 ' timer, with an optional "*interval count" suffix such as "Daily
                                 ' 08:00*15 3".
-                                s = s.Substring(Right.Length + 1)
+                                s = s.Substring(Kind.Length + 1)
 
                                 '# Stop Processing Past Schedules During Transition
                                 Dim StopCtr As Int32 = 0
@@ -136,7 +136,7 @@ Module Searcher
                                 ' A date or number that fails to convert below resumes into its
                                 ' Then block; DoSendThis skips the schedule when Err is set.
                                 Err.Clear()
-                                Select Case Right
+                                Select Case Kind
                                     Case "Yearly"
                                         ' The timer is "MM-dd HH:mm" and is compared as text, so
                                         ' its fields must be zero-padded to match.

@@ -929,41 +929,41 @@ BadSche:
     End Sub
     Public Function GetLicenseText(ByVal licenseType As String) As String
         If Not startPath Like "*Debug" Then On Error Resume Next
-        Dim split_text As String = String.Empty
+        Dim text As String = String.Empty
         Select Case licenseType
             Case "F"
-                split_text = "Free License"
+                text = "Free License"
             Case "P"
-                split_text = "Personal License"
+                text = "Personal License"
             Case "H"
-                split_text = "Home License"
+                text = "Home License"
             Case "E"
-                split_text = "Enterprise License"
+                text = "Enterprise License"
             Case Else
                 ' Unknown or empty codes are shown as the free tier.
-                split_text = "Free License"
+                text = "Free License"
         End Select
 
-        Return split_text
+        Return text
     End Function
     Public Function GetLicenseOffer(ByVal licenseType As String) As String
         If Not startPath Like "*Debug" Then On Error Resume Next
-        Dim split_text As String = String.Empty
+        Dim text As String = String.Empty
         Select Case licenseType
             Case "F"
-                split_text = "Offers up to 50 emails to send monthly."
+                text = "Offers up to 50 emails to send monthly."
             Case "P"
-                split_text = "Offers up to 300 emails to send monthly."
+                text = "Offers up to 300 emails to send monthly."
             Case "H"
-                split_text = "Offers up to 900 emails to send monthly."
+                text = "Offers up to 900 emails to send monthly."
             Case "E"
-                split_text = "Offers unlimited emails to send monthly."
+                text = "Offers unlimited emails to send monthly."
             Case Else
                 ' Unknown or empty codes get the free-tier quota of 50.
-                split_text = "Offers up to 50 emails to send monthly."
+                text = "Offers up to 50 emails to send monthly."
         End Select
 
-        Return split_text
+        Return text
     End Function
 
     Public Sub VersionControl()

@@ -1,12 +1,12 @@
-' The main window (J2 to J15) as the program shows it, under Xvfb.
+' The main window as the program shows it, under Xvfb.
 Public Class MainTests
     Private Function Shown() As Main
         NewDb()
-        Return Shown2()
+        Return ShownAgain()
     End Function
 
     ' The window shown again over the same database.
-    Private Function Shown2() As Main
+    Private Function ShownAgain() As Main
         Dim m As Main = My.MyProject.Forms.Main
         m.Show()
         Application.DoEvents()
@@ -129,7 +129,7 @@ Public Class MainTests
             Assert.Equal({"Connected to the SMTP server successfully."}, Answer("OK", Sub() Click(m.bSATest)))
             ss.Modify("INSERT INTO smtps(server, port, protocol, auth, email) VALUES('127.0.0.1', 2526, 'N', 'N', 'closed@example.com')")
             Answer("Yes", Sub() m.Close())
-            m = Shown2()
+            m = ShownAgain()
             Click(m.lSMTPs)
             Assert.Equal(14, m.lvSMTPs.Items(1).Tag.ToString.Split(vbTab).Length)
             m.lvSMTPs.Items(0).Selected = False
@@ -165,7 +165,7 @@ Public Class MainTests
             Assert.Equal("Y", ov.GetAppSetting("USE_PROXY"))
             ss.Modify("INSERT INTO proxies(server, port, protocol, auth, user, passwd) VALUES('127.0.0.1', 1081, 's5', 'N', '', '')")
             Answer("Yes", Sub() m.Close())
-            m = Shown2()
+            m = ShownAgain()
             Click(m.lProxies)
             Assert.True(m.cbProxy.Checked)
             m.lvProxies.Items(0).Selected = False
@@ -177,7 +177,7 @@ Public Class MainTests
             defProxy = ""
             ss.Modify("INSERT INTO smtps(server, port, protocol, auth, email) VALUES('127.0.0.1', 2525, 'N', 'N', 'sam@example.com')")
             Answer("Yes", Sub() m.Close())
-            m = Shown2()
+            m = ShownAgain()
             Click(m.lSMTPs)
             defProxy = ""
             Answer("OK", Sub() Click(m.bSATest))
@@ -212,7 +212,7 @@ Public Class MainTests
             ' The start position: "T" starts in the tray once the timer ticks.
             startPos = "T"
             Answer("Yes", Sub() m.Close())
-            m = Shown2()
+            m = ShownAgain()
             Dim sw As Stopwatch = Stopwatch.StartNew()
             Do While m.Visible AndAlso sw.ElapsedMilliseconds < 5000
                 Application.DoEvents()

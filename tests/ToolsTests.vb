@@ -1,4 +1,4 @@
-' The email files checker (J10), the rules it rests on, and the Queue & Log Manager (J11).
+' The email files checker, the rules it rests on, and the Queue & Log Manager.
 Public Class ToolsTests
     <Fact>
     Public Sub CheckerReportsEachInvalidFile()
@@ -35,10 +35,10 @@ Public Class ToolsTests
             Dim f As String = WriteIni(folder, "s.ini", "Hi", "Subject=S", "Schedule=" & bad, "To=a@example.com")
             Assert.Equal(f & vbNewLine & "Invalid schedule - '" & bad & "'.", FileChecker(f))
         Next
-        Dim f2 As String = WriteIni(folder, "s.ini", "Hi", "Subject=S", "Schedule=Monthly LastDay 08:00|Yearly 02-29 08:00|Specific 2026-12-31 23:59*120 1")
-        Assert.Equal(f2 & vbNewLine & "No [To/CC/BCC] data found.", FileChecker(f2))
-        Dim f3 As String = WriteIni(folder, "s.ini", "Hi", "Subject=S", "Schedule=Daily 08:00", "BCC=Ann|Lee|ann@example.com")
-        Assert.Equal(f3 & vbNewLine & "'Ann|Lee|ann@example.com' must be formatted as 'Name|Address'.", FileChecker(f3))
+        Dim threeKinds As String = WriteIni(folder, "s.ini", "Hi", "Subject=S", "Schedule=Monthly LastDay 08:00|Yearly 02-29 08:00|Specific 2026-12-31 23:59*120 1")
+        Assert.Equal(threeKinds & vbNewLine & "No [To/CC/BCC] data found.", FileChecker(threeKinds))
+        Dim threeParts As String = WriteIni(folder, "s.ini", "Hi", "Subject=S", "Schedule=Daily 08:00", "BCC=Ann|Lee|ann@example.com")
+        Assert.Equal(threeParts & vbNewLine & "'Ann|Lee|ann@example.com' must be formatted as 'Name|Address'.", FileChecker(threeParts))
         ' Sending drops what the checker would refuse and keeps the names.
         Dim list As Net.Mail.MailAddressCollection = GetRecipientsFromString(" Ann Lee | ann@example.com ,bad@, ,bo@example.com,A|B|c@example.com")
         Assert.Equal({"""Ann Lee"" <ann@example.com>", "bo@example.com"}, list.Select(Function(a) a.ToString()))

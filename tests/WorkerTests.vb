@@ -1,5 +1,5 @@
-' Searcher (J16) and Emailer (J17) as Startup starts them, against aiosmtpd, microsocks and
-' tinyproxy; Shutdown (J18).
+' Searcher and Emailer as Startup starts them, against aiosmtpd, microsocks and
+' tinyproxy; Shutdown.
 Public Class WorkerTests
     <Fact>
     Public Sub DueFilesAreQueuedOnce()
@@ -56,7 +56,7 @@ Public Class WorkerTests
     <Fact>
     Public Sub QueuedFileReachesTheServer()
         NewSender(2525)
-        Dim folder As String = NewFolder(), subj As String = "J17 " & Guid.NewGuid().ToString("N")
+        Dim folder As String = NewFolder(), subj As String = "Queued " & Guid.NewGuid().ToString("N")
         Dim bcc As String = Path.Combine(folder, "bcc.txt"), notes As String = Path.Combine(folder, "notes.txt")
         File.WriteAllText(bcc, "Bo Bcc|bo@example.com" & vbNewLine & vbNewLine & "bee@example.com")
         File.WriteAllText(notes, "attached notes")
