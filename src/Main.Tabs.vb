@@ -516,7 +516,7 @@ Partial Public Class Main
         nudOBOInterval.Value = oboInterval
     End Sub
 
-    Private Sub bHTML_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles llEditor.LinkClicked, llSEditor.LinkClicked
+    Private Sub EditorLinks_LinkClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles llEditor.LinkClicked, llSEditor.LinkClicked
         If Not startPath Like "*Debug" Then On Error Resume Next
         HTMLEditor.ShowDialog()
     End Sub
